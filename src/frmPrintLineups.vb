@@ -503,7 +503,7 @@ Public Class frmPrintLineups
                 ' unheaded first column.
                 For iPosColCtr = 0 To dtblPosCount.Columns.Count - 1
                     ' print the name
-                    e.Graphics.DrawString(util.DsStrField(dtblPosCount, iPosRowCount, CStr(iPosColCtr), False, Nothing), ReportFont, System.Drawing.Brushes.Black, iCurrentX + (iPosColCtr * iPlayerCol), iCurrentY)
+                    e.Graphics.DrawString(util.DsStrField(dtblPosCount, iPosRowCount, dtblPosCount.Columns(iPosColCtr).ColumnName, False, Nothing), ReportFont, System.Drawing.Brushes.Black, iCurrentX + (iPosColCtr * iPlayerCol), iCurrentY)
                 Next
 
                 ' draw a line below the player
