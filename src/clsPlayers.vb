@@ -326,7 +326,6 @@ Public Class clsPlayers
             ' if we get something, map the record
             If iRecsAff > 0 Then
                 iPlayerID = util.DsIntField(dsPlayers.Tables(0), 0, "Player_ID")
-                iSeasonID = util.DsIntField(dsPlayers.Tables(0), 0, "Season_ID")
                 sPlayerName = util.DsStrField(dsPlayers.Tables(0), 0, "Player_Name")
                 sPlayerFirstName = util.DsStrField(dsPlayers.Tables(0), 0, "Player_First_Name")
                 sPlayerLastName = util.DsStrField(dsPlayers.Tables(0), 0, "Player_Last_Name")
