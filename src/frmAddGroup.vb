@@ -121,7 +121,7 @@ Public Class frmAddGroup
         End Try
     End Sub
 
-    Private Sub pageUpdateGroup_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pageUpdateGroup.Enter
+    Private Sub pageUpdateGroup_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabctrlGroups.SelectedIndexChanged
         Try
             FillDataGridView()
         Catch ex As Exception
@@ -133,7 +133,7 @@ Public Class frmAddGroup
     Private Sub FillDataGridView()
         Try
             Dim dt As DataTable
-            ' The Enter event fires on every visit to the page, so the grid is cleared first.
+            ' The tab change fires on every visit to the page, so the grid is cleared first.
             ' Without this, rows would be added twice, and Rows(i) below would no longer line up
             ' with dt row i.
             Me.dgvGroups.Rows.Clear()
@@ -143,6 +143,7 @@ Public Class frmAddGroup
                 Me.dgvGroups.Rows(i).Cells("Group_ID").Value = Me.util.DsIntField(dt, i, "Group_ID", 0)
                 Me.dgvGroups.Rows(i).Cells("Group_Name").Value = Me.util.DsStrField(dt, i, "Group_Name", False, Nothing)
             Next
+            Me.dgvGroups.RefreshEdit()
         Catch ex As Exception
             ' Each level adds its own name, so the logged message reads like
             ' "frmAddGroup.pageUpdateGroup_Enter->frmAddGroup.FillDataGridView->" followed by the

@@ -103,10 +103,10 @@ Public Class frmAddResultField
 	End Sub
 	
 	''' <summary>
-	''' Enter fires each time focus comes into this page. Both grids are reloaded from the stored
+	''' This runs each time the user changes tabs. Both grids are reloaded from the stored
 	''' fields, so any unsaved renames, toggles or moves are lost.
 	''' </summary>
-	Private Sub pageUpdateFields_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles pageUpdateFields.Enter
+	Private Sub pageUpdateFields_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabctrlAddOrUpdate.SelectedIndexChanged
 		Try
 			'Get fields we track for
 			Dim tblOurResultFields As DataTable = [field].GetResultFields(True, False)
@@ -125,7 +125,7 @@ Public Class frmAddResultField
 	Private Sub FillResultFieldDataGrid(ByRef dgv As DataGridView, ByRef dtbl As DataTable)
 		Try
 			Dim i As Integer
-			' Clearing first means a repeated Enter does not append duplicate rows. It also makes
+			' Clearing first means a repeated tab change does not append duplicate rows. It also makes
 			' each newly added row's index equal i.
 			dgv.Rows.Clear()
 			For i = 0 To dtbl.Rows.Count - 1
@@ -134,8 +134,9 @@ Public Class frmAddResultField
 				dgv.Rows.Add()
 				dgv.Rows(i).Cells("Field_ID").Value = util.DsIntField(dtbl, i, "Field_ID", 0)
 				dgv.Rows(i).Cells("Field_Name").Value = util.DsStrField(dtbl, i, "Field_Name", False, Nothing)
-				dgv.Rows(i).Cells("Is_Active").Value = util.BoolToString(CStr(util.DsIntField(dtbl, i, "Is_Active", 0)), "True", "False")
+				dgv.Rows(i).Cells("Is_Active").Value = CBool(util.BoolToString(CStr(util.DsIntField(dtbl, i, "Is_Active", 0)), "True", "False"))
 			Next
+			dgv.RefreshEdit()
 		Catch ex As Exception
 			Throw New Exception("frmAddResultField.FillResultFieldDataGrid->" & ex.Message, ex)
 		End Try

@@ -138,8 +138,9 @@ Public Class frmEditAllPlayers
                 dgvPlayers.Rows(i).Cells("Phone").Value = util.DsStrField(dt, i, "Phone", False, Nothing)
                 dgvPlayers.Rows(i).Cells("Email").Value = util.DsStrField(dt, i, "Email", False, Nothing)
                 dgvPlayers.Rows(i).Cells("Player_Comments").Value = util.DsStrField(dt, i, "Player_Comments", False, Nothing)
-                dgvPlayers.Rows(i).Cells("Is_Active").Value = util.BoolToString(CStr(util.DsIntField(dt, i, "Is_Active", 0)), "True", "False")
+                dgvPlayers.Rows(i).Cells("Is_Active").Value = CBool(util.BoolToString(CStr(util.DsIntField(dt, i, "Is_Active", 0)), "True", "False"))
             Next
+            dgvPlayers.RefreshEdit()
         Catch ex As Exception
             Throw New Exception("frmEditAllPlayers.FillPlayerDataGrid->" & ex.Message, ex)
         End Try
