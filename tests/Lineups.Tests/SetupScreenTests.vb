@@ -140,7 +140,7 @@ Public Class SetupScreenTests
         AddPlayer(iSeasonID, "Bea", "Cole")
         Using closer As New ModalCloser, frm As New frmEditAllPlayers
             frm.Show()
-            Assert.Equal(True, frm.dgvPlayers.Rows(1).Cells("Is_Active").Value)
+            Assert.Equal(Of Object)(True, frm.dgvPlayers.Rows(1).Cells("Is_Active").Value)
             frm.dgvPlayers.CurrentCell = frm.dgvPlayers.Rows(1).Cells("Player_First_Name")
             frm.dgvPlayers.EditingControl.Text = "Beatrice"
             frm.dgvPlayers.EndEdit()
@@ -211,7 +211,7 @@ Public Class SetupScreenTests
                 frm.cmdAddNewField.PerformClick()
             Next
             frm.tabctrlAddOrUpdate.SelectedTab = frm.pageUpdateFields
-            Assert.Equal(True, frm.dgvOurResultFields.Rows(0).Cells("Is_Active").Value)
+            Assert.Equal(Of Object)(True, frm.dgvOurResultFields.Rows(0).Cells("Is_Active").Value)
             frm.dgvOurResultFields.CurrentCell = frm.dgvOurResultFields.Rows(1).Cells("Field_Name")
             frm.cmdMoveUp.PerformClick()
             frm.tabctrlResultFields.SelectedTab = frm.pageTheirFields
