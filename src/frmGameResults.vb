@@ -215,12 +215,12 @@ Public Class frmGameResults
             Dim iBreakNumber As Integer
             ' Only the id and name are taken from dtblPlayers; the break cells start blank and are
             ' filled from the saved totals below.
-            Dim sPlayerRow(1 + season.Number_Of_Breaks + 1) As String
+            Dim sPlayerRow(1 + season.Number_Of_Breaks) As String
             For i As Integer = 0 To dtblPlayers.Rows.Count - 1
                 sPlayerRow(0) = util.DsStrField(dtblPlayers, i, "Player_ID", False, Nothing)
                 sPlayerRow(1) = util.DsStrField(dtblPlayers, i, "Player_Name", False, Nothing)
                 For j As Integer = 1 To season.Number_Of_Breaks
-                    sPlayerRow(j + 2) = ""
+                    sPlayerRow(j + 1) = ""
                 Next
                 dgv.Rows.Add(sPlayerRow)
             Next
@@ -274,6 +274,7 @@ Public Class frmGameResults
             Dim iFieldValue As Integer
             Dim iBreakNumber As Integer
             Dim iRowNum As Integer = 0
+            dgv.Rows.Add()
             If Not dtblFieldTotals Is Nothing Then
                 For i As Integer = 0 To dtblFieldTotals.Rows.Count - 1
                     iFieldValue = util.DsIntField(dtblFieldTotals, i, "Field_Value", 0)

@@ -974,6 +974,7 @@ Public Class frmMain
             Dim sValue As String
 
             j = 0
+            dgv.Rows.Add()
             If iFieldID <> -1 Then
                 fieldresult.Season_ID = season.Season_ID
                 fieldresult.Field_ID = iFieldID
@@ -1042,7 +1043,7 @@ Public Class frmMain
             If bIsOurTeam Then
 
                 'Already filled the totals column
-                Dim iNewRow As Integer = dgv.NewRowIndex
+                Dim iNewRow As Integer = dgv.Rows.Add()
                 'Now loop through the columns
                 For j = iStart To dgv.Columns.Count - 1
                     iTotal = 0
