@@ -604,11 +604,11 @@ Public Class frmMain
             notify.ErrorNotification("Could not open form.", errHandler.InsertError("frmMain.dgvGames_CellContentClick->" & ex.Message), "Program Error")
         End Try
     End Sub
-    Private Sub dgvGames_RowHeaderMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvGames.RowHeaderMouseDoubleClick
+    Private Sub dgvGames_RowHeaderMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvGames.CellMouseDoubleClick
         Try
             Dim EditGame As New frmEditGame
             'For the game in question!
-            EditGame.Game_ID = dgvGames.SelectedRows(0).Cells("Game_ID").Value.ToString
+            EditGame.Game_ID = dgvGames.Rows(e.RowIndex).Cells("Game_ID").Value.ToString
             EditGame.ShowDialog()
             'And, refresh grids
             If EditGame.GameUpdated Then
