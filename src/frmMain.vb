@@ -991,7 +991,7 @@ Public Class frmMain
                     iValue = util.DsIntField(mydt, j, "Field_Value", 0)
                     iBreakNumber = util.DsIntField(mydt, j, "Break_Number", 1)
                     ' Opponent grids have no ID or name columns, so break N sits in column N-1.
-                    ' Every value sums into the single row 0, which must exist before this runs.
+                    ' Every value sums into the single row 0, added above.
                     sValue = dgv.Rows(0).Cells(iBreakNumber - 1).FormattedValue
                     If Integer.TryParse(sValue, iCurrentTotal) Then
                         dgv.Rows(0).Cells(iBreakNumber - 1).Value = iValue + iCurrentTotal
