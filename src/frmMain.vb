@@ -604,11 +604,11 @@ Public Class frmMain
             notify.ErrorNotification("Could not open form.", errHandler.InsertError("frmMain.dgvGames_CellContentClick->" & ex.Message), "Program Error")
         End Try
     End Sub
-    Private Sub dgvGames_RowHeaderMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvGames.RowHeaderMouseDoubleClick
+    Private Sub dgvGames_RowHeaderMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvGames.CellMouseDoubleClick
         Try
             Dim EditGame As New frmEditGame
             'For the game in question!
-            EditGame.Game_ID = dgvGames.SelectedRows(0).Cells("Game_ID").Value.ToString
+            EditGame.Game_ID = dgvGames.Rows(e.RowIndex).Cells("Game_ID").Value.ToString
             EditGame.ShowDialog()
             'And, refresh grids
             If EditGame.GameUpdated Then
@@ -974,6 +974,7 @@ Public Class frmMain
             Dim sValue As String
 
             j = 0
+            dgv.Rows.Add()
             If iFieldID <> -1 Then
                 fieldresult.Season_ID = season.Season_ID
                 fieldresult.Field_ID = iFieldID
@@ -990,7 +991,7 @@ Public Class frmMain
                     iValue = util.DsIntField(mydt, j, "Field_Value", 0)
                     iBreakNumber = util.DsIntField(mydt, j, "Break_Number", 1)
                     ' Opponent grids have no ID or name columns, so break N sits in column N-1.
-                    ' Every value sums into the single row 0, which must exist before this runs.
+                    ' Every value sums into the single row 0, added above.
                     sValue = dgv.Rows(0).Cells(iBreakNumber - 1).FormattedValue
                     If Integer.TryParse(sValue, iCurrentTotal) Then
                         dgv.Rows(0).Cells(iBreakNumber - 1).Value = iValue + iCurrentTotal
@@ -1042,7 +1043,7 @@ Public Class frmMain
             If bIsOurTeam Then
 
                 'Already filled the totals column
-                Dim iNewRow As Integer = dgv.NewRowIndex
+                Dim iNewRow As Integer = dgv.Rows.Add()
                 'Now loop through the columns
                 For j = iStart To dgv.Columns.Count - 1
                     iTotal = 0
