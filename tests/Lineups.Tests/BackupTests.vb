@@ -11,6 +11,8 @@ Public Class BackupTests
         Using closer As New ModalCloser, frm As New frmBackup
             closer.OnModal = Sub(dlg) PickFile(dlg, sBackup)
             frm.Show()
+            frm.sfdBackup.InitialDirectory = sFolder
+            frm.ofdRestore.InitialDirectory = sFolder
             frm.cmdBackup.PerformClick()
             AddTeam("Hawks")
             frm.cmdRestore.PerformClick()
