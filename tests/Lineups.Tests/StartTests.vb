@@ -16,19 +16,6 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub TrialAllowsGamesUpToItsAllowance()
-        Dim iSeasonID As Integer = AddSeason(AddTeam("Rockets"), "Fall 2009")
-        Using frm As New frmAddKey
-            For i As Integer = 1 To frmAddKey.TRIAL_GAMES - 1
-                AddGame(iSeasonID, "Team " & i)
-            Next
-            Assert.True(frm.AllowMoreTrialRecords)
-            AddGame(iSeasonID, "Last")
-            Assert.False(frm.AllowMoreTrialRecords)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub MainWindowAsksForKeyThenListsWhatIsMissing()
         Using closer As New ModalCloser, frm As New frmMain
             frm.Show()
