@@ -63,9 +63,7 @@ Public Class ClassLayerTests
         Dim scheme As New clsSchemes With {.Season_ID = iSeasonID, .Scheme_Name = "2-3-2"}
         scheme.AddScheme()
         For i As Integer = 0 To 1
-            Dim group As New clsGroups With {.Group_Name = If(i = 0, "Forwards", "Defense")}
-            group.AddGroup()
-            Dim position As New clsPositions With {.Scheme_ID = scheme.Scheme_ID, .Group_ID = i + 1, .Block_Num = i + 1, .Position_Name = "P" & i}
+            Dim position As New clsPositions With {.Scheme_ID = scheme.Scheme_ID, .Group_ID = i * 2 + 1, .Block_Num = i + 1, .Position_Name = "P" & i}
             position.AddPosition()
             Dim playerpos As New clsPlayerPositions With {.Player_ID = iaPlayers(i), .Position_ID = i + 1, .Game_ID = iGameID, .Break_Number = 1}
             playerpos.AddPlayerPosition()
@@ -76,7 +74,7 @@ Public Class ClassLayerTests
         Dim dt As DataTable = New clsGoals().GetGroupGoalCounts(New ArrayList From {iSeasonID}, iTotal)
         Assert.Equal(3, iTotal)
         Dim dictPercent = dt.Rows.Cast(Of DataRow).ToDictionary(Function(r) CStr(r("Group_Name")), Function(r) CStr(r("Percentage")))
-        Assert.Equal("66.67%", dictPercent("Forwards"))
+        Assert.Equal("66.67%", dictPercent("Forward"))
         Assert.Equal("33.33%", dictPercent("Defense"))
     End Sub
 

@@ -10,12 +10,10 @@ Public Class LineupTests
     Public Sub New()
         iSeasonID = AddSeason(AddTeam("Rockets"), "Fall 2009")
         AddPlayer(iSeasonID, "Amy", "Baker")
-        Dim grp As New clsGroups With {.Group_Name = "Forward"}
-        grp.AddGroup()
         Dim scheme As New clsSchemes With {.Season_ID = iSeasonID, .Scheme_Name = "2-3-2"}
         scheme.AddScheme()
         iSchemeID = scheme.Scheme_ID
-        Dim pos As New clsPositions With {.Scheme_ID = iSchemeID, .Block_Num = 3, .Group_ID = CInt(Scalar("SELECT MAX(Group_ID) FROM Groups")), .Position_Name = "Striker"}
+        Dim pos As New clsPositions With {.Scheme_ID = iSchemeID, .Block_Num = 3, .Group_ID = 1, .Position_Name = "Striker"}
         pos.AddPosition()
         iGameID = AddGame(iSeasonID, "Comets")
     End Sub

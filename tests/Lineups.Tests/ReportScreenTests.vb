@@ -19,9 +19,8 @@ Public Class ReportScreenTests
         iAnnaID = AddPlayer(iFallID, "Anna", "Brown")
         Dim iCaraID As Integer = AddPlayer(iFallID, "Cara", "Davis")
         db.ExecParamSQL("INSERT INTO Season_Players (Season_ID, Player_ID) VALUES (?, ?)", iSpringID, iAnnaID)
-        db.ExecParamSQL("INSERT INTO Groups (Group_Name) VALUES ('Forward'), ('Defense')")
         db.ExecParamSQL("INSERT INTO Schemes (Season_ID, Scheme_Name) VALUES (?, 'Diamond')", iFallID)
-        db.ExecParamSQL("INSERT INTO Positions (Scheme_ID, Group_ID, Block_Num, Position_Name) VALUES (1, 1, 3, 'Striker'), (1, 2, 13, 'Back')")
+        db.ExecParamSQL("INSERT INTO Positions (Scheme_ID, Group_ID, Block_Num, Position_Name) VALUES (1, 1, 3, 'Striker'), (1, 3, 13, 'Back')")
         db.ExecParamSQL("INSERT INTO Result_Field_Def (Field_Name, Sort_Order, Is_Active, Track_For_Us, Track_For_Them) VALUES ('Assists', 1, 1, 1, 0)")
         iGameID = AddGame(iFallID, "Comets")
         AddGoals(iGameID, iAnnaID, 2, True, 1)
@@ -100,7 +99,7 @@ Public Class ReportScreenTests
             frm.SeasonPositionCountsToolStripMenuItem.PerformClick()
         End Using
         ' One game of four quarters: Anna played once as a forward and once in defense.
-        Assert.Equal("Anna B,1,1,2;Cara D,,1,3;", sCounts)
+        Assert.Equal("Anna B,1,,1,,2;Cara D,,,1,,3;", sCounts)
     End Sub
 
     <Fact>

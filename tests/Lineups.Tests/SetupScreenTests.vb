@@ -153,10 +153,6 @@ Public Class SetupScreenTests
     <Fact>
     Public Sub FormationIsSavedAndReopened()
         Dim iSeasonID As Integer = AddSeason(AddTeam("Rockets"), "Fall 2009")
-        For Each sGroup As String In {"Forwards", "Midfield", "Defense", "Goalie"}
-            Dim group As New clsGroups With {.Group_Name = sGroup}
-            group.AddGroup()
-        Next
         Dim iaBlocks() As Integer = {2, 4, 6, 8, 10, 12, 14, 21}
         Using closer As New ModalCloser, frm As New frmAddScheme With {.Team_ID = 1, .Season_ID = iSeasonID}
             Dim iBlock As Integer
@@ -191,13 +187,13 @@ Public Class SetupScreenTests
                 frm.cmdAddGroup.PerformClick()
             Next
             frm.tabctrlGroups.SelectedTab = frm.pageUpdateGroup
-            frm.dgvGroups.CurrentCell = frm.dgvGroups.Rows(1).Cells("Group_Name")
-            Assert.Equal("Forwards", frm.dgvGroups.Rows(0).Cells("Group_Name").Value)
+            frm.dgvGroups.CurrentCell = frm.dgvGroups.Rows(5).Cells("Group_Name")
+            Assert.Equal("Forwards", frm.dgvGroups.Rows(4).Cells("Group_Name").Value)
             frm.dgvGroups.EditingControl.Text = "Backs"
             frm.dgvGroups.EndEdit()
             frm.cmdUpdateGroups.PerformClick()
         End Using
-        Assert.Equal("Forwards,Backs", Scalar("SELECT group_concat(Group_Name) FROM (SELECT Group_Name FROM Groups ORDER BY Group_ID)"))
+        Assert.Equal("Forward,Midfield,Defense,Goalie,Forwards,Backs", Scalar("SELECT group_concat(Group_Name) FROM (SELECT Group_Name FROM Groups ORDER BY Group_ID)"))
     End Sub
 
     <Fact>
