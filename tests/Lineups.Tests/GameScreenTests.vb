@@ -5,18 +5,6 @@
 Public Class GameScreenTests
     Inherits TestDatabase
 
-    Private Shared Sub ShowForm(ByVal frm As Form)
-        frm.Show()
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>Presses the button of a message box whose text is sButton (e.g. "Yes").</summary>
-    Friend Shared Sub PressButton(ByVal frm As Form, ByVal sButton As String)
-        For Each btn As Button In frm.Controls.OfType(Of Button)()
-            If btn.Text.Replace("&", "") = sButton Then btn.PerformClick()
-        Next
-    End Sub
-
     <Fact>
     Public Sub NewGameIsSavedAndListedInPastGames()
         Dim iTeamID As Integer = AddTeam("Rockets")
@@ -58,7 +46,7 @@ Public Class GameScreenTests
             ShowForm(frm)
             closer.OnModal = Sub(f) If TypeOf f Is frmEditGame Then sOpened = DirectCast(f, frmEditGame).txtPlayAgainst.Text
             ' A user's double-click on the game's row, as the grid raises it.
-            GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.dgvGames, {New DataGridViewCellMouseEventArgs(4, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
+            Raise(frm.dgvGames, "OnCellMouseDoubleClick", New DataGridViewCellMouseEventArgs(4, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)))
         End Using
         Assert.Equal("Comets", sOpened)
         Using closer As New ModalCloser, frm As New frmEditGame With {.Game_ID = iGameID}
@@ -66,7 +54,7 @@ Public Class GameScreenTests
             frm.txtPlayAgainst.Text = "Jets"
             frm.cmdUpdate.PerformClick()
             Assert.Equal("Jets", Scalar("SELECT Played_Against FROM Games WHERE Game_ID = " & iGameID))
-            closer.OnModal = Sub(f) PressButton(f, "Yes")
+            closer.OnModal = Sub(f) Press(f, "Yes")
             frm.cmdDelete.PerformClick()
         End Using
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM Games"))

@@ -31,11 +31,6 @@ Public Class ReportScreenTests
         db.ExecParamSQL("INSERT INTO Result_Field_Value (Game_ID, Break_Number, Player_ID, Field_ID, Field_Value, Is_Our_Team) VALUES (?, 1, ?, 1, 1, 1)", iGameID, iCaraID)
     End Sub
 
-    Private Shared Sub ShowForm(ByVal frm As Form)
-        frm.Show()
-        Application.DoEvents()
-    End Sub
-
     Private Shared Function GridText(ByVal dgv As DataGridView) As String
         Dim sText As String = ""
         For Each row As DataGridViewRow In dgv.Rows
@@ -125,7 +120,7 @@ Public Class ReportScreenTests
                 ' The page the preview shows: PrintPage drawn on a bitmap (no printer needed).
                 g.Clear(Drawing.Color.White)
                 Dim rect As New Drawing.Rectangle(0, 0, 1100, 850)
-                GetType(Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmPrint.PrintDocument1, {New Drawing.Printing.PrintPageEventArgs(g, rect, rect, Nothing)})
+                Raise(frmPrint.PrintDocument1, "OnPrintPage", New Drawing.Printing.PrintPageEventArgs(g, rect, rect, Nothing))
                 ' Anna's name in the first quarter's striker block (block 3: x 175, the first lineup row).
                 Dim iDark As Integer = (From x In Enumerable.Range(175, 40) From y In Enumerable.Range(60, 20) Where bmp.GetPixel(x, y).GetBrightness() < 0.5).Count()
                 Assert.True(iDark > 0)

@@ -1,28 +1,9 @@
-Imports System.Drawing
-Imports System.Reflection
-
 ''' <summary>
 ''' The setup screens as a user drives them: seasons, players, formations, position groups and stat
 ''' fields.
 ''' </summary>
 Public Class SetupScreenTests
     Inherits TestDatabase
-
-    ''' <summary>Clicks the button of a modal window whose text (without its access key) is sText.</summary>
-    Private Shared Sub Press(ByVal ctl As Control, ByVal sText As String)
-        For Each child As Control In ctl.Controls
-            If TypeOf child Is Button AndAlso child.Text.Replace("&", "") = sText Then
-                CType(child, Button).PerformClick()
-                Return
-            End If
-            Press(child, sText)
-        Next
-    End Sub
-
-    ''' <summary>Raises a control's protected event method, as the mouse or the printer would.</summary>
-    Private Shared Sub Raise(ByVal oTarget As Object, ByVal sMethod As String, ByVal e As EventArgs)
-        oTarget.GetType().GetMethod(sMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oTarget, {e})
-    End Sub
 
     <Fact>
     Public Sub SeasonIsAddedThenRenamed()

@@ -23,6 +23,28 @@ Public MustInherit Class TestDatabase
         End Try
     End Sub
 
+    ''' <summary>Shows a form and lets its Load run.</summary>
+    Protected Shared Sub ShowForm(ByVal frm As Form)
+        frm.Show()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Clicks the button of a modal window whose text (without its access key) is sText.</summary>
+    Protected Shared Sub Press(ByVal ctl As Control, ByVal sText As String)
+        For Each child As Control In ctl.Controls
+            If TypeOf child Is Button AndAlso child.Text.Replace("&", "") = sText Then
+                CType(child, Button).PerformClick()
+                Return
+            End If
+            Press(child, sText)
+        Next
+    End Sub
+
+    ''' <summary>Raises a control's protected event method, as the mouse or the printer would.</summary>
+    Protected Shared Sub Raise(ByVal oTarget As Object, ByVal sMethod As String, ByVal e As EventArgs)
+        oTarget.GetType().GetMethod(sMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oTarget, {e})
+    End Sub
+
     Protected Function Scalar(ByVal sSql As String) As String
         Dim sValue As String = ""
         Call New clsDataAccess().ExecScalarSQL(sSql, sValue)
