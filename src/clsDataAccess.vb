@@ -33,6 +33,29 @@ Public Class clsDataAccess
     End Sub
 
     ''' <summary>
+    ''' Runs an INSERT; iRowCount is the number of rows it added. When it added any, sNewID is the
+    ''' key the database gave the new row (@@IDENTITY, read on the same connection, so another
+    ''' user's insert can't take its place); otherwise sNewID keeps its value. Values passed in
+    ''' oValues are its parameters, one ? each, in order.
+    ''' </summary>
+    Public Sub ExecInsertSQL(ByVal sSql As String, ByRef iRowCount As Integer, ByRef sNewID As String, ByVal ParamArray oValues() As Object)
+        Try
+            Using conn As DbConnection = OpenConnection()
+                Using cmd As DbCommand = NewCommand(conn, sSql, oValues)
+                    iRowCount = cmd.ExecuteNonQuery()
+                End Using
+                If iRowCount > 0 Then
+                    Using cmd As DbCommand = NewCommand(conn, "SELECT @@IDENTITY")
+                        sNewID = CStr(cmd.ExecuteScalar())
+                    End Using
+                End If
+            End Using
+        Catch ex As Exception
+            Throw New Exception("clsDataAccess.ExecInsertSQL->" & ex.Message & " SQL: " & sSql, ex)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Runs a query for one value; sValue is its text, "" when it is NULL or no row comes back.
     ''' </summary>
     Public Sub ExecScalarSQL(ByVal sSql As String, ByRef sValue As String)
@@ -59,12 +82,7 @@ Public Class clsDataAccess
     Public Function ExecParamSQL(ByVal sSql As String, ByVal ParamArray oValues() As Object) As Integer
         Try
             Using conn As DbConnection = OpenConnection()
-                Using cmd As DbCommand = NewCommand(conn, sSql)
-                    For Each oValue As Object In oValues
-                        Dim prm As DbParameter = cmd.CreateParameter()
-                        prm.Value = oValue
-                        cmd.Parameters.Add(prm)
-                    Next
+                Using cmd As DbCommand = NewCommand(conn, sSql, oValues)
                     Return cmd.ExecuteNonQuery()
                 End Using
             End Using
@@ -100,10 +118,16 @@ Public Class clsDataAccess
         Return ConfigurationManager.ConnectionStrings("Lineups").ConnectionString.Replace("|DataDirectory|", sFolder)
     End Function
 
-    Private Function NewCommand(ByVal conn As DbConnection, ByVal sSql As String) As DbCommand
+    ''' <summary>A command on conn, with oValues as its parameters, one ? each, in order.</summary>
+    Private Function NewCommand(ByVal conn As DbConnection, ByVal sSql As String, ByVal ParamArray oValues() As Object) As DbCommand
         Dim cmd As DbCommand = Factory.CreateCommand()
         cmd.Connection = conn
         cmd.CommandText = sSql
+        For Each oValue As Object In oValues
+            Dim prm As DbParameter = cmd.CreateParameter()
+            prm.Value = oValue
+            cmd.Parameters.Add(prm)
+        Next
         Return cmd
     End Function
 

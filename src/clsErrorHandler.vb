@@ -10,8 +10,7 @@ Public Class clsErrorHandler
     Public Function InsertError(ByVal sMsg As String) As String
         Try
             Dim sErrorID As String = ""
-            db.ExecParamSQL("INSERT INTO Errors (Error_Date, Error_Message) VALUES (?, ?)", Now.ToString("yyyy-MM-dd HH:mm:ss"), sMsg)
-            db.ExecScalarSQL("SELECT MAX(Error_ID) FROM Errors", sErrorID)
+            db.ExecInsertSQL("INSERT INTO Errors (Error_Date, Error_Message) VALUES (?, ?)", 0, sErrorID, Now.ToString("yyyy-MM-dd HH:mm:ss"), sMsg)
             Return sErrorID
         Catch ex As Exception
             Throw New Exception("clsErrorHandler.InsertError->" & ex.Message, ex)

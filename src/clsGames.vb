@@ -53,15 +53,8 @@ Public Class clsGames
                     util.AddApostrophe(sGameResults) & "')"
 
             ' execute the sql statement
-            db.ExecSQL(sSQL, iRecsAffected)
-
-            ' if something was updated
-            If iRecsAffected > 0 Then
-                ' get the game ID for the last updated record
-                sSQL = "SELECT MAX(Game_ID) FROM Games"
-                db.ExecScalarSQL(sSQL, iGameID)
-
-            End If
+            ' execute the sql statement; if something was added, get the game ID it was given
+            db.ExecInsertSQL(sSQL, iRecsAffected, iGameID)
 
         Catch ex As Exception
 

@@ -371,15 +371,9 @@ Public Class clsPlayers
                     & "', '" & util.AddApostrophe(sPhone) & "', '" & util.AddApostrophe(sEmail) & "', '" & util.AddApostrophe(sPlayerComments) _
                     & "', " & util.BoolValue(bIsActive) & ")"
 
-            db.ExecSQL(sSQL, iRecsAff, Nothing)
-
-            ' The new ID is read back as the highest Player_ID. That matches the inserted row only
-            ' if no other insert lands between the two statements. If the insert affected no rows,
+            ' The new ID is the key the insert gave the row. If the insert affected no rows,
             ' Player_ID keeps its earlier value.
-            If iRecsAff > 0 Then
-                sSQL = "SELECT MAX(Player_ID) FROM Players"
-                db.ExecScalarSQL(sSQL, iPlayerID)
-            End If
+            db.ExecInsertSQL(sSQL, iRecsAff, iPlayerID)
 
         Catch excep As Exception
             Throw New Exception("clsPlayers.AddPlayer->" & excep.Message, excep)

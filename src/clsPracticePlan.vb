@@ -63,13 +63,8 @@ Public Class clsPracticePlan
                    util.AddApostrophe(sComments) & "')"
 
             'Execute the Action Query:
-            db.ExecSQL(sSQL, iCount)
-
-            If iCount > 0 Then
-                'Record insertion succeeded. Need to pass back the new ID value:
-                sSQL = "SELECT MAX(Practice_Plan_ID) FROM Practice_Plans"
-                db.ExecScalarSQL(sSQL, sNewID)
-            End If
+            'When the record insertion succeeds, the new ID value comes back to pass on:
+            db.ExecInsertSQL(sSQL, iCount, sNewID)
 
             'Now return that value:
             Return CInt(IIf(sNewID <> "", sNewID, -1))

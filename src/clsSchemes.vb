@@ -113,11 +113,8 @@ Public Class clsSchemes
                    "VALUES (" & iSeasonID & ", '" & util.AddApostrophe(sSchemeName) & "')"
 
             'Execute the Action Query:
-            db.ExecSQL(sSQL, iCount)
-
-            'Now get the new scheme ID and assign it to the private variable:
-            sSQL = "SELECT MAX(Scheme_ID) FROM Schemes"
-            db.ExecScalarSQL(sSQL, iSchemeID)
+            'Execute the Action Query and assign the new scheme ID to the private variable:
+            db.ExecInsertSQL(sSQL, iCount, iSchemeID)
 
         Catch ex As Exception
             Throw New Exception("clsSchemes.AddScheme->" & ex.Message, ex)

@@ -241,13 +241,8 @@ Public Class clsSeasons
                 ", " & iNumBreaks & _
                 ")"
 
-            db.ExecSQL(strSQL, rows, Nothing)
-
-            ' The new season's ID is read as the highest Season_ID in the table.
-            If rows > 0 Then
-                strSQL = "SELECT MAX(Season_ID) FROM Seasons"
-                db.ExecScalarSQL(strSQL, strScalar)
-            End If
+            ' The new season's ID is the key the insert gave it.
+            db.ExecInsertSQL(strSQL, rows, strScalar)
 
             ' Stays -1 when the insert reports no rows, since strScalar starts as "-1".
             CopySeason = CInt(strScalar)

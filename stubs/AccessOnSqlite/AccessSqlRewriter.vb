@@ -6,11 +6,12 @@ Imports System.Text.RegularExpressions
 '''   1. an alias reused later in the same SELECT list gets its expression in its place;
 '''   2. + beside a text literal joins text, as ||;
 '''   3. / divides as decimals;
-'''   4. FORMAT(x, '##.##') gives Access's text, up to that many decimals.
+'''   4. FORMAT(x, '##.##') gives Access's text, up to that many decimals;
+'''   5. @@IDENTITY, the last key this connection inserted, is last_insert_rowid().
 ''' </summary>
 Public NotInheritable Class AccessSqlRewriter
 
-    Private Shared ReadOnly rxToken As New Regex("'(?:[^']|'')*'|\[[^\]]*\]|[A-Za-z_][A-Za-z0-9_]*|[0-9]+(?:\.[0-9]+)?|\s+|.", RegexOptions.Compiled)
+    Private Shared ReadOnly rxToken As New Regex("'(?:[^']|'')*'|\[[^\]]*\]|[A-Za-z_][A-Za-z0-9_]*|@@[A-Za-z]+|[0-9]+(?:\.[0-9]+)?|\s+|.", RegexOptions.Compiled)
 
     Private Sub New()
     End Sub
@@ -30,6 +31,7 @@ Public NotInheritable Class AccessSqlRewriter
             If IsWord(lstTokens(i), "FORMAT") Then ReplaceFormat(lstTokens, i)
         Next
         For i As Integer = 0 To lstTokens.Count - 1
+            If IsWord(lstTokens(i), "@@IDENTITY") Then lstTokens(i) = "last_insert_rowid()"
             If lstTokens(i) = "+" AndAlso (IsText(lstTokens, Neighbour(lstTokens, i, -1)) OrElse IsText(lstTokens, Neighbour(lstTokens, i, 1))) Then
                 lstTokens(i) = "||"
             End If
