@@ -38,10 +38,10 @@ Public Class clsSeasonToFile
     ''' "Spring_League.html". Two seasons with the same name write to the same file.
     ''' </summary>
     Public Function OutputSeasonToHtml(ByVal iSeasonID As Integer) As clsIndexOutput
+        Dim tw As System.IO.StreamWriter = Nothing
         Try
             Dim sFileName As String = ""
             Dim sb, sbGoals, sbTeamsGoals As System.Text.StringBuilder
-            Dim tw As System.IO.StreamWriter
             Dim io As New clsIndexOutput
             Dim iWon, iLost, iTied As Integer
             iWon = 0 : iLost = 0 : iTied = 0
@@ -106,6 +106,8 @@ Public Class clsSeasonToFile
             io.Tied = iTied
             Return io
         Catch ex As Exception
+            ' A failure part way through still closes the file.
+            If tw IsNot Nothing Then tw.Dispose()
             Throw New Exception("clsSeasonToFile.OutputSeasonToHtml->" & ex.Message, ex)
         End Try
     End Function

@@ -69,8 +69,10 @@ Public Class frmAddGame
                     cmdSetLineup.Enabled = True
                     cmdCreateGame.Enabled = False
                     cmdCreateAnother.Visible = True
+                    notify.SuccessNotification("Game successfully added!", "Success")
+                Else
+                    notify.WarningNotification("The game was not added.", "Game Not Saved")
                 End If
-                notify.SuccessNotification("Game successfully added!", "Success")
             Else
                 notify.WarningNotification("Please enter an opponent.", "Missing Data Values")
             End If
@@ -159,6 +161,8 @@ Public Class frmAddGame
 
     Private Sub dgvGames_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGames.CellContentClick
         Try
+            ' A click on a column header (row -1) names no game.
+            If e.RowIndex < 0 Then Exit Sub
             ' Indexes 7 and 8 are the cmdLineups and cmdResults columns, by their order in the
             ' designer's column list. Reordering or inserting columns there changes which buttons
             ' these branches answer.

@@ -26,6 +26,8 @@ Public Class frmAddPlayers
     ''' before the save runs. Callers read it through Player_Saved.
     ''' </summary>
     Private bPlayerSaved As Boolean = False
+    ''' <summary>The grid row the next printed page starts with; 0 when a print starts.</summary>
+    Private iPrintRow As Int32 = 0
 
     Private Sub frmAddPlayers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -314,6 +316,8 @@ Public Class frmAddPlayers
                 'add a new player
                 player.AddPlayer()
                 player.AddPlayerToSeason()
+                ' The new player is now the one being edited, so a second save updates them.
+                txtPlayerID.Text = player.Player_ID
             Else
                 'update the player record
                 player.UpdatePlayer()
@@ -332,8 +336,8 @@ Public Class frmAddPlayers
         Try
             player.Season_ID = cbSeasons.SelectedValue
 
-            ' -1 marks a player with no ID yet. txtPlayerID is only filled from a loaded player,
-            ' so it holds a whole number or nothing.
+            ' -1 marks a player with no ID yet. txtPlayerID is only filled from a loaded or just
+            ' added player, so it holds a whole number or nothing.
             player.Player_ID = IIf(txtPlayerID.Text <> "", txtPlayerID.Text, -1)
             player.Player_Name = txtPlayerName.Text
             player.Player_First_Name = txtPlayerFirstName.Text
@@ -518,7 +522,7 @@ Public Class frmAddPlayers
 
             'cycle through the results to print
             y_track = y_track + (line_space * 1)
-            For i = 0 To dgvPlayers.Rows.Count - 1
+            For i = iPrintRow To dgvPlayers.Rows.Count - 1
                 e.Graphics.DrawString(dgvPlayers.Rows(i).Cells(2).FormattedValue & " " & dgvPlayers.Rows(i).Cells(3).FormattedValue, font_row, Brushes.Black, x_first, y_track)
                 e.Graphics.DrawString(dgvPlayers.Rows(i).Cells(4).FormattedValue, font_row, Brushes.Black, x_last, y_track)
                 e.Graphics.DrawString(dgvPlayers.Rows(i).Cells(6).FormattedValue, font_row, Brushes.Black, x_parents, y_track)
@@ -532,7 +536,17 @@ Public Class frmAddPlayers
                 e.Graphics.DrawLine(Pens.Black, 25, y_track, 900, y_track)
 
                 y_track = y_track + (line_space * 1)
+                ' A row with no room left above the bottom margin goes on the next page.
+                If i < dgvPlayers.Rows.Count - 1 AndAlso y_track + (line_space * 3) > e.MarginBounds.Bottom Then
+                    e.HasMorePages = True
+                    Exit For
+                End If
             Next
+            ' The next page starts after the last row drawn here; after the last page, the next
+            ' print starts over.
+            iPrintRow = IIf(e.HasMorePages, i + 1, 0)
+            font_row.Dispose()
+            font_heading.Dispose()
 
         Catch ex As Exception
             Dim oError As New clsErrorHandler

@@ -176,9 +176,9 @@ Public Class frmAddScheme
             lblbPosition = pnlTemp.Controls.Item("Label" & iIndex)
 
             If e.Button = Windows.Forms.MouseButtons.Left Then ' activates the position on the grid
-                ' Once the count equals the season maximum, every left-click is refused, including
+                ' Once the count reaches the season maximum, every left-click is refused, including
                 ' one on a block already in the table.
-                If hashPositions.Count <> season.Max_Players_On_Field Then
+                If hashPositions.Count < season.Max_Players_On_Field Then
                     sPositionName = InputBox("Position Name", "Name the Position")
                     ' InputBox returns "" on Cancel or empty input, and then the block is left as
                     ' it was.

@@ -30,7 +30,8 @@ Public Class frmGameResults
             Dim dtblOpponentGoals As DataTable
             Dim dtblPlayerGoals As DataTable
             ' The ids start at -1 in the constructor. The caller must set Season_ID and Game_ID
-            ' before the form is shown.
+            ' before the form is shown. notify comes first, for the error handler below.
+            notify = New clsNotify
             If iSeasonID = -1 Or iGameID = -1 Then Throw New Exception("Programming Error! Season ID or Game ID not passed in to form.")
             team = New clsTeams
             season = New clsSeasons
@@ -40,7 +41,6 @@ Public Class frmGameResults
             fieldresult = New clsFieldResults
             goal = New clsGoals
             util = New clsUtilityLib
-            notify = New clsNotify
             season.Season_ID = iSeasonID
             ' The season must be loaded first, because the team id comes from it and
             ' Number_Of_Breaks decides the grid columns.

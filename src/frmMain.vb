@@ -766,7 +766,10 @@ Public Class frmMain
             ' Runs backwards from the last page down to index 1 so each removal does not shift the
             ' pages still to be removed. Page 0, the fixed Goals page with its grid, stays.
             For i = tabctrl.TabCount - 1 To 1 Step -1
+                Dim pg As TabPage = tabctrl.TabPages(i)
                 tabctrl.TabPages.RemoveAt(i)
+                ' The removed page and its grid are not used again.
+                pg.Dispose()
             Next
         Catch ex As Exception
             Throw New Exception("frmMain.ClearUserTabs->" & ex.Message, ex)

@@ -82,8 +82,8 @@ Public Class frmMultiSeasonGamesRpt
     Private Sub cbTeams_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbTeams.SelectedIndexChanged
 
         Try
-            ' Switching teams clears the grid and the won, lost, tied and goal boxes so totals
-            ' from the old team don't stay on screen.
+            ' Switching teams clears the grid and the won, lost, tied, goal, average and game
+            ' count boxes so totals from the old team don't stay on screen.
             myutil.FillSeasonsListBox(lstSeasons, cbTeams.SelectedValue)
             dgvGames.Rows.Clear()
             txtWon.Text = ""
@@ -91,6 +91,9 @@ Public Class frmMultiSeasonGamesRpt
             txtTied.Text = ""
             txtGoalsFor.Text = ""
             txtGoalsAgainst.Text = ""
+            txtAvgGoalsFor.Text = ""
+            txtAvgGoalsAgainst.Text = ""
+            txtTotalGames.Text = ""
 
         Catch ex As Exception
             Dim myError As clsErrorHandler = New clsErrorHandler()
@@ -154,9 +157,9 @@ Public Class frmMultiSeasonGamesRpt
                 End If
             Next
 
-            'calculate the averages
-            txtAvgGoalsFor.Text = Format((txtGoalsFor.Text / iTotalGames), "##.##")
-            txtAvgGoalsAgainst.Text = Format((txtGoalsAgainst.Text / iTotalGames), "##.##")
+            'calculate the averages (with no games yet, over one game, so they show zero goals)
+            txtAvgGoalsFor.Text = Format((txtGoalsFor.Text / Math.Max(iTotalGames, 1)), "##.##")
+            txtAvgGoalsAgainst.Text = Format((txtGoalsAgainst.Text / Math.Max(iTotalGames, 1)), "##.##")
 
             txtTotalGames.Text = iTotalGames
 

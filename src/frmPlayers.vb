@@ -22,6 +22,8 @@ Public Class frmPlayers
     Dim iTeamID As Integer = -1
     Dim notify As clsNotify
     Dim bPlayerDeleted As Boolean = False
+    ''' <summary>The grid row the next printed page starts with; 0 when a print starts.</summary>
+    Dim iPrintRow As Integer = 0
 
     Private Sub frmPlayers_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -156,9 +158,9 @@ Public Class frmPlayers
             If e.ColumnIndex = 1 Then
                 If (Me.dgvPlayers.EditingControl IsNot Nothing) Then
                     cb = CType(Me.dgvPlayers.EditingControl, ComboBox)
-                    ' Only a chosen player fills the row. The stored details then replace anything
-                    ' already typed in that row.
-                    If cb.SelectedValue > -1 Then
+                    ' Only a chosen player fills the row (no choice at all is Nothing). The stored
+                    ' details then replace anything already typed in that row.
+                    If cb.SelectedValue IsNot Nothing AndAlso cb.SelectedValue > -1 Then
                         player.Player_ID = cb.SelectedValue
                         player.GetPlayerForID()
                         dgvPlayers.Rows(e.RowIndex).Cells("Player_ID").Value = player.Player_ID
@@ -375,7 +377,7 @@ Public Class frmPlayers
             e.Graphics.DrawLine(Pens.Black, 25, iYposition, 800, iYposition)
             iYposition = iYposition + (iLineHeight * 1)
 
-            For iRow = 0 To dgvPlayers.Rows.Count - 1
+            For iRow = iPrintRow To dgvPlayers.Rows.Count - 1
                 ' Cells are read by index, so this depends on the column order built in
                 ' SetupPlayersDataGrid: 3 first name, 4 last name, 5 parents, 6 address, 7 phone,
                 ' 8 email. Columns the user drags change only DisplayIndex, so the printout keeps
@@ -389,7 +391,18 @@ Public Class frmPlayers
                 iYposition = iYposition + (iLineHeight * 2)
                 e.Graphics.DrawLine(Pens.Black, 25, iYposition, 800, iYposition)
                 iYposition = iYposition + (iLineHeight * 1)
+                ' A row with no room left above the bottom margin goes on the next page; the blank
+                ' new-entry row at the end starts none.
+                If iRow < dgvPlayers.Rows.Count - 1 AndAlso Not dgvPlayers.Rows(iRow + 1).IsNewRow AndAlso iYposition + (iLineHeight * 3) > e.MarginBounds.Bottom Then
+                    e.HasMorePages = True
+                    Exit For
+                End If
             Next
+            ' The next page starts after the last row drawn here; after the last page, the next
+            ' print starts over.
+            iPrintRow = IIf(e.HasMorePages, iRow + 1, 0)
+            fnt.Dispose()
+            fntheader.Dispose()
         Catch ex As Exception
             Dim oErr As clsErrorHandler
             oErr = New clsErrorHandler

@@ -382,6 +382,7 @@ Public Class frmResults
             ' Only the team is passed, and the season and player selections are not carried over.
             frm.TeamID = CInt(cbTeams.SelectedValue)
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             Dim errhand As New clsErrorHandler
             notify.ErrorNotification("Could not open form.", _

@@ -268,9 +268,9 @@ Public Class frmSetLineups
                     dtblPlayerGroups.Rows(iCount).Item(sGroupName) = iTotal
 
                     iOut = util.DsIntField(dtblPlayerGroups, iCount, sOutText, season.Number_Of_Breaks)
-                    ' Each removal gives back one sat-out period to balance the decrement in
-                    ' AddPlayerToGroup.
-                    If iOut <= season.Number_Of_Breaks Then
+                    ' Each removal gives back one sat-out period, up to the number of breaks, to
+                    ' balance the decrement in AddPlayerToGroup.
+                    If iOut < season.Number_Of_Breaks Then
                         iOut = iOut + 1
                     End If
                     dtblPlayerGroups.Rows(iCount).Item(sOutText) = iOut
@@ -429,7 +429,7 @@ Public Class frmSetLineups
                     dtblPlayerPos.Rows(iCount).Item(sPositionName) = iTotal
 
                     iOut = util.DsIntField(dtblPlayerPos, iCount, sOutText, season.Number_Of_Breaks)
-                    If iOut <= season.Number_Of_Breaks Then
+                    If iOut < season.Number_Of_Breaks Then
                         iOut = iOut + 1
                     End If
                     dtblPlayerPos.Rows(iCount).Item(sOutText) = iOut

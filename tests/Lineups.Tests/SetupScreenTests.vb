@@ -41,6 +41,9 @@ Public Class SetupScreenTests
             frm.txtPlayerFirstName.Text = "Amy"
             frm.txtPlayerLastName.Text = "Brown"
             frm.cmdSave.PerformClick()
+            ' A second save of the player just added updates them.
+            frm.txtPlayerPhone.Text = "555-1234"
+            frm.cmdSave.PerformClick()
             frm.dgvPlayers.CurrentCell = frm.dgvPlayers.Rows(1).Cells("Player_Name")
             Assert.Equal("Cole", frm.txtPlayerLastName.Text)
             frm.txtPlayerPhone.Text = "555-9999"
@@ -51,6 +54,7 @@ Public Class SetupScreenTests
         End Using
         Assert.Equal("Amy B,Bea C,Zoe O", Scalar("SELECT group_concat(Player_Name) FROM (SELECT Player_Name FROM Players p, Season_Players sp WHERE p.Player_ID = sp.Player_ID AND Season_ID = " & iSeasonID & " ORDER BY Player_Name)"))
         Assert.Equal("555-9999", Scalar("SELECT Phone FROM Players WHERE Player_ID = " & iBeaID))
+        Assert.Equal("555-1234", Scalar("SELECT Phone FROM Players WHERE Player_Name = 'Amy B'"))
     End Sub
 
     <Fact>
@@ -82,20 +86,55 @@ Public Class SetupScreenTests
         AddPlayer(iSeasonID, "Bea", "Cole")
         Using closer As New ModalCloser, frm As New frmAddPlayers With {.Team_ID = 1, .Season_ID = iSeasonID}
             frm.Show()
-            Using bmp As New Bitmap(1100, 850), g As Graphics = Graphics.FromImage(bmp)
-                g.Clear(Color.White)
-                Raise(frm.PrintDocument1, "OnPrintPage", New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 1100, 850), New Rectangle(0, 0, 1100, 850), Nothing))
-                ' Rows start six line spaces below the top margin and take three line spaces each.
-                Dim iLineSpace As Integer = CInt(New Font("Arial", 8).GetHeight(g))
-                For iRow As Integer = 0 To 2
-                    Dim iTop As Integer = 25 + 6 * iLineSpace + iRow * 3 * iLineSpace
-                    Dim bInk As Boolean = Enumerable.Range(25, 150).Any(Function(x) Enumerable.Range(iTop, iLineSpace).Any(Function(y) bmp.GetPixel(x, y).R < 128))
-                    Assert.Equal(iRow < 2, bInk)
-                Next
-            End Using
+            Assert.Equal({True, True, False}, PrintedRows(frm.PrintDocument1, 850, False))
+            ' A page with room for one row: the second player goes on a second page.
+            Assert.Equal({True, False, False}, PrintedRows(frm.PrintDocument1, 25 + 10 * LineSpace(), True))
+            Assert.Equal({True, False, False}, PrintedRows(frm.PrintDocument1, 25 + 10 * LineSpace(), False))
             Assert.Empty(closer.Shown)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SeasonRosterGridPrintsOnePlayerAPageAndKeepsARowWithNoPick()
+        Dim iSeasonID As Integer = AddSeason(AddTeam("Rockets"), "Fall 2009")
+        Dim iAmyID As Integer = AddPlayer(iSeasonID, "Amy", "Brown")
+        AddPlayer(iSeasonID, "Bea", "Cole")
+        Using closer As New ModalCloser, frm As New frmPlayers With {.Team_ID = 1, .Season_ID = iSeasonID}
+            frm.Show()
+            Assert.Equal({True, False, False}, PrintedRows(frm.PrintDocument1, 25 + 10 * LineSpace(), True))
+            Assert.Equal({True, False, False}, PrintedRows(frm.PrintDocument1, 25 + 10 * LineSpace(), False))
+            ' Tabbing through the Player cell without choosing anyone leaves the row as it was
+            ' (CellLeave raised while the cell is still in edit, as Windows raises it).
+            frm.dgvPlayers.CurrentCell = frm.dgvPlayers.Rows(0).Cells("Player")
+            CType(frm.dgvPlayers.EditingControl, ComboBox).SelectedIndex = -1
+            Raise(frm.dgvPlayers, "OnCellLeave", New DataGridViewCellEventArgs(1, 0))
+            Assert.Equal(Of Object)(iAmyID, frm.dgvPlayers.Rows(0).Cells("Player_ID").Value)
+            Assert.Equal(Of Object)("Amy B", frm.dgvPlayers.Rows(0).Cells("Player_Name").Value)
+            Assert.Empty(closer.Shown)
+        End Using
+    End Sub
+
+    Private Shared Function LineSpace() As Integer
+        Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp), fnt As New Font("Arial", 8)
+            Return CInt(fnt.GetHeight(g))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Prints one roster page whose bottom margin is at iBottom, checks whether more pages follow,
+    ''' and tells which of the first three row places hold a name (rows start six line spaces
+    ''' below the top and take three line spaces each).
+    ''' </summary>
+    Private Shared Function PrintedRows(ByVal doc As Printing.PrintDocument, ByVal iBottom As Integer, ByVal bMorePages As Boolean) As Boolean()
+        Using bmp As New Bitmap(1100, 850), g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.White)
+            Dim e As New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 1100, iBottom), New Rectangle(0, 0, 1100, 850), Nothing)
+            Raise(doc, "OnPrintPage", e)
+            Assert.Equal(bMorePages, e.HasMorePages)
+            Return (From iRow In Enumerable.Range(0, 3) Let iTop = 25 + (6 + iRow * 3) * LineSpace()
+                    Select Enumerable.Range(25, 150).Any(Function(x) Enumerable.Range(iTop, LineSpace()).Any(Function(y) bmp.GetPixel(x, y).R < 128))).ToArray()
+        End Using
+    End Function
 
     <Fact>
     Public Sub EmailListHasEachAddress()
