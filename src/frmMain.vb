@@ -572,6 +572,8 @@ Public Class frmMain
         ' Columns 7 and 8 are cmdLineups and cmdResults, by their place in the column list set in
         ' the designer. Reordering the columns changes which button opens which form.
         Try
+            ' A click on a column header (row -1) names no game.
+            If e.RowIndex < 0 Then Exit Sub
             '7 is the column with lineups
             If e.ColumnIndex = 7 Then
                 'If they are going to add lineups, open lineup form
@@ -606,6 +608,8 @@ Public Class frmMain
     End Sub
     Private Sub dgvGames_RowHeaderMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvGames.CellMouseDoubleClick
         Try
+            ' A double-click on a column header (row -1) names no game.
+            If e.RowIndex < 0 Then Exit Sub
             Dim EditGame As New frmEditGame
             'For the game in question!
             EditGame.Game_ID = dgvGames.Rows(e.RowIndex).Cells("Game_ID").Value.ToString
@@ -645,6 +649,8 @@ Public Class frmMain
     Private Sub dgvPlans_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPlans.CellContentClick
         ' Column 3 is cmdEdit, by its place after Plan_ID, Practice_Date and Short_Description.
         Try
+            ' A click on a column header (row -1) names no plan.
+            If e.RowIndex < 0 Then Exit Sub
             '3 is the column with the edit button
             If e.ColumnIndex = 3 Then
                 Dim PracticePlan As New frmPracticePlan
