@@ -10,12 +10,14 @@ Public Class ctrlLineups
     Public Event GridReset()
 
     ''' <summary>
-    ''' The blocks by block number (0 unused), and what each holds.
+    ''' The blocks by block number (0 unused), and what each holds. The player's ID is kept with
+    ''' the name, so a player since taken off the season still saves in their place.
     ''' </summary>
     Friend lblBlocks(21) As Label
     Private sPositionNames(21) As String
     Private iPositionIDs(21) As Integer
     Private sPlayerNames(21) As String
+    Private iPlayerIDs(21) As Integer
     ''' <summary>
     ''' The formation drawn on the field; the combo may already show the next one.
     ''' </summary>
@@ -74,6 +76,7 @@ Public Class ctrlLineups
             dtbl = game.GetPositionsForGameAndBreak(iBreakNum)
             For iRow = 0 To dtbl.Rows.Count - 1
                 sPlayerNames(util.DsIntField(dtbl, iRow, "Block_Num")) = util.DsStrField(dtbl, iRow, "Player_Name")
+                iPlayerIDs(util.DsIntField(dtbl, iRow, "Block_Num")) = util.DsIntField(dtbl, iRow, "Player_ID")
                 ShowBlock(util.DsIntField(dtbl, iRow, "Block_Num"))
             Next
         Catch ex As Exception
@@ -132,10 +135,15 @@ Public Class ctrlLineups
         Try
             Dim iBlock As Integer = Array.IndexOf(lblBlocks, sender)
             Dim sPlayerName As String = e.Data.GetData(GetType(String))
+            Dim player As New clsPlayers
 
             If Array.IndexOf(sPlayerNames, sPlayerName) > 0 Then TakePlayerOff(Array.IndexOf(sPlayerNames, sPlayerName))
             If sPlayerNames(iBlock) <> "" Then TakePlayerOff(iBlock)
             sPlayerNames(iBlock) = sPlayerName
+            player.Season_ID = iSeasonID
+            player.Player_Name = sPlayerName
+            player.GetPlayerForSeasonAndName()
+            iPlayerIDs(iBlock) = player.Player_ID
             ShowBlock(iBlock)
             SaveLineup()
             RaiseEvent PlayerPositioned(sPlayerName, sPositionNames(iBlock), iSchemeID)
@@ -227,7 +235,6 @@ Public Class ctrlLineups
     Private Sub SaveLineup()
         Try
             Dim playerPos As New clsPlayerPositions
-            Dim player As clsPlayers
             Dim iBlock As Integer
 
             playerPos.Game_ID = iGameID
@@ -235,11 +242,7 @@ Public Class ctrlLineups
             playerPos.DeletePlayerPositionsForGameAndBreak()
             For iBlock = 1 To 21
                 If sPlayerNames(iBlock) <> "" Then
-                    player = New clsPlayers
-                    player.Season_ID = iSeasonID
-                    player.Player_Name = sPlayerNames(iBlock)
-                    player.GetPlayerForSeasonAndName()
-                    playerPos.Player_ID = player.Player_ID
+                    playerPos.Player_ID = iPlayerIDs(iBlock)
                     playerPos.Position_ID = iPositionIDs(iBlock)
                     playerPos.AddPlayerPosition()
                 End If

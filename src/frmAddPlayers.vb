@@ -313,7 +313,8 @@ Public Class frmAddPlayers
             ' An empty ID adds a new player and puts them on the selected season at once. An
             ' update changes only the player record and leaves season membership alone.
             If txtPlayerID.Text = "" Then
-                'add a new player
+                'add a new player, active whatever the player shown before was
+                player.Is_Active = True
                 player.AddPlayer()
                 player.AddPlayerToSeason()
                 ' The new player is now the one being edited, so a second save updates them.

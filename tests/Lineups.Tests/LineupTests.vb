@@ -4,12 +4,12 @@
 Public Class LineupTests
     Inherits TestDatabase
 
-    Private iSeasonID, iGameID, iSchemeID As Integer
+    Private iSeasonID, iGameID, iSchemeID, iAmyID As Integer
     Private ReadOnly events As New List(Of String)
 
     Public Sub New()
         iSeasonID = AddSeason(AddTeam("Rockets"), "Fall 2009")
-        AddPlayer(iSeasonID, "Amy", "Baker")
+        iAmyID = AddPlayer(iSeasonID, "Amy", "Baker")
         Dim scheme As New clsSchemes With {.Season_ID = iSeasonID, .Scheme_Name = "2-3-2"}
         scheme.AddScheme()
         iSchemeID = scheme.Scheme_ID
@@ -33,8 +33,8 @@ Public Class LineupTests
         ctrl.Block_DragDrop(ctrl.lblBlocks(iBlock), New DragEventArgs(New DataObject(sPlayerName), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
 
-    Private Function Stored() As String
-        Return Scalar("SELECT COUNT(*) FROM Player_Positions pp, Positions p WHERE pp.Position_ID = p.Position_ID AND Game_ID = " & iGameID & " AND Break_Number = 2 AND Block_Num = 3")
+    Private Function Stored(Optional ByVal iBlock As Integer = 3) As String
+        Return Scalar("SELECT COUNT(*) FROM Player_Positions pp, Positions p WHERE pp.Position_ID = p.Position_ID AND Game_ID = " & iGameID & " AND Break_Number = 2 AND Block_Num = " & iBlock)
     End Function
 
     <Fact>
@@ -57,6 +57,21 @@ Public Class LineupTests
             events.Clear()
             Assert.Equal("Striker" & vbCrLf & "Amy B", ShowLineup(frm2).lblBlocks(3).Text)
             Assert.Empty(events)
+            Assert.Empty(closer.Shown)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PlayerTakenOffTheSeasonKeepsTheirPlaceWhenThePeriodChanges()
+        AddPlayer(iSeasonID, "Bea", "Cole")
+        Dim pos As New clsPositions With {.Scheme_ID = iSchemeID, .Block_Num = 5, .Group_ID = 2, .Position_Name = "Wing"}
+        pos.AddPosition()
+        Using closer As New ModalCloser, frm As New Form, frm2 As New Form
+            Drop(ShowLineup(frm), 3, "Amy B")
+            Dim player As New clsPlayers With {.Player_ID = iAmyID, .Season_ID = iSeasonID}
+            player.RemovePlayerFromSeason()
+            Drop(ShowLineup(frm2), 5, "Bea C")
+            Assert.Equal({"1", "1"}, {Stored(3), Stored(5)})
             Assert.Empty(closer.Shown)
         End Using
     End Sub

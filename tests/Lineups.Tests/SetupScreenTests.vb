@@ -34,6 +34,7 @@ Public Class SetupScreenTests
         Dim iZoeID As Integer = AddPlayer(AddSeason(iTeamID, "Fall 2009"), "Zoe", "Other")
         Dim iSeasonID As Integer = AddSeason(iTeamID, "Spring 2010")
         Dim iBeaID As Integer = AddPlayer(iSeasonID, "Bea", "Cole")
+        Call New clsDataAccess().ExecParamSQL("UPDATE Players SET Is_Active = 0 WHERE Player_ID = ?", iBeaID)
         Using closer As New ModalCloser, frm As New frmAddPlayers With {.Team_ID = iTeamID, .Season_ID = iSeasonID}
             frm.Show()
             frm.cmdAddNew.PerformClick()
@@ -48,13 +49,18 @@ Public Class SetupScreenTests
             Assert.Equal("Cole", frm.txtPlayerLastName.Text)
             frm.txtPlayerPhone.Text = "555-9999"
             frm.cmdSave.PerformClick()
+            ' A new player is active, though the one shown before (Bea) is not.
+            frm.cmdAddNew.PerformClick()
+            frm.txtPlayerName.Text = "Cal D"
+            frm.cmdSave.PerformClick()
             frm.cbPlayers.SelectedValue = iZoeID
             frm.cmdAddToTeam.PerformClick()
             Assert.True(frm.Player_Saved)
         End Using
-        Assert.Equal("Amy B,Bea C,Zoe O", Scalar("SELECT group_concat(Player_Name) FROM (SELECT Player_Name FROM Players p, Season_Players sp WHERE p.Player_ID = sp.Player_ID AND Season_ID = " & iSeasonID & " ORDER BY Player_Name)"))
+        Assert.Equal("Amy B,Bea C,Cal D,Zoe O", Scalar("SELECT group_concat(Player_Name) FROM (SELECT Player_Name FROM Players p, Season_Players sp WHERE p.Player_ID = sp.Player_ID AND Season_ID = " & iSeasonID & " ORDER BY Player_Name)"))
         Assert.Equal("555-9999", Scalar("SELECT Phone FROM Players WHERE Player_ID = " & iBeaID))
         Assert.Equal("555-1234", Scalar("SELECT Phone FROM Players WHERE Player_Name = 'Amy B'"))
+        Assert.Equal("0 1", Scalar("SELECT group_concat(Is_Active, ' ') FROM (SELECT Is_Active FROM Players WHERE Player_Name IN ('Bea C', 'Cal D') ORDER BY Player_Name)"))
     End Sub
 
     <Fact>
