@@ -164,6 +164,9 @@ Public Class frmGameResults
                 .CellBorderStyle = DataGridViewCellBorderStyle.Single
                 .GridColor = SystemColors.ActiveBorder
                 .RowHeadersVisible = False
+                ' The rows are the season's players or the one opponent row; a row typed in
+                ' below them would be saved, and lost again when the form reopens.
+                .AllowUserToAddRows = False
                 .AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(224, 224, 224)
 
                 If bIsOurTeam Then

@@ -75,6 +75,8 @@ Public Class GameScreenTests
             DirectCast(frm.tabctrlPlayerTotals.TabPages(1).Controls(0), DataGridView).Rows(0).Cells("Quarter 2").Value = "1"
             frm.cmdSaveOurResults.PerformClick()
             frm.TabControl1.SelectedTab = frm.pageOpponentResults
+            ' One row for the opponent, and no blank row to type a second one into.
+            Assert.Equal(1, frm.dgvOpponentGoals.Rows.Count)
             frm.dgvOpponentGoals.Rows(0).Cells("Quarter 2").Value = "1"
             DirectCast(frm.tabctrlOpponentTotals.TabPages(1).Controls(0), DataGridView).Rows(0).Cells("Quarter 1").Value = "4"
             frm.cmdSaveOpponentResults.PerformClick()
