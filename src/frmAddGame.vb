@@ -55,8 +55,11 @@ Public Class frmAddGame
 
     Private Sub cmdCreateGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreateGame.Click
         Try
-            ' An opponent made only of spaces counts as missing.
-            If txtPlayAgainst.Text.Trim <> "" Then
+            ' A team with no season yet has no season list to add the game to. An opponent made
+            ' only of spaces counts as missing.
+            If cbSeasons.SelectedValue Is Nothing Then
+                notify.WarningNotification("Please choose a season.", "Missing Data Values")
+            ElseIf txtPlayAgainst.Text.Trim <> "" Then
                 game = New clsGames
                 game.Season_ID = CInt(cbSeasons.SelectedValue)
                 game.Game_Date = dtpickGameDate.Value

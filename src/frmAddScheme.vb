@@ -215,6 +215,11 @@ Public Class frmAddScheme
     ''' </summary>
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
+            ' A team with no season yet has nowhere to keep the formation.
+            If cbSeasons.SelectedValue Is Nothing Then
+                notify.WarningNotification("Please choose a season.", "Missing Data Values")
+                Exit Sub
+            End If
             Dim textenum As IDictionaryEnumerator
             Dim position As clsPositions
             Dim scheme As clsSchemes

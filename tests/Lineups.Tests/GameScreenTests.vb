@@ -18,6 +18,16 @@ Public Class GameScreenTests
             Application.DoEvents()
             Assert.Equal("Comets", frm.dgvGames.Rows(0).Cells("Played_Against").Value)
         End Using
+        ' A team with no season yet gets no game, and no word of success.
+        Dim iHawksID As Integer = AddTeam("Hawks")
+        Using closer As New ModalCloser, frm As New frmAddGame
+            ShowForm(frm)
+            frm.cbTeams.SelectedValue = iHawksID
+            frm.txtPlayAgainst.Text = "Lions"
+            frm.cmdCreateGame.PerformClick()
+            Assert.Equal({"Missing Data Values"}, closer.Shown.Select(Function(s) s.Split(":"c)(0)))
+        End Using
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM Games WHERE Played_Against = 'Lions'"))
     End Sub
 
     <Fact>
