@@ -53,7 +53,7 @@ Public Class clsGames
                     util.AddApostrophe(sGameResults) & "')"
 
             ' execute the sql statement
-            ' execute the sql statement; if something was added, get the game ID it was given
+            ' if something was added, get the game ID it was given
             db.ExecInsertSQL(sSQL, iRecsAffected, iGameID)
 
         Catch ex As Exception

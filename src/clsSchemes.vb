@@ -113,7 +113,7 @@ Public Class clsSchemes
                    "VALUES (" & iSeasonID & ", '" & util.AddApostrophe(sSchemeName) & "')"
 
             'Execute the Action Query:
-            'Execute the Action Query and assign the new scheme ID to the private variable:
+            'The new scheme ID is assigned to the private variable.
             db.ExecInsertSQL(sSQL, iCount, iSchemeID)
 
         Catch ex As Exception

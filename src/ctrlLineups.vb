@@ -56,6 +56,7 @@ Public Class ctrlLineups
             Dim game As New clsGames
             Dim dtbl As DataTable
             Dim iRow As Integer
+            Dim iBlock As Integer
 
             myutil.FillSchemesComboBox(cbSchemes, iSeasonID)
             players.Season_ID = iSeasonID
@@ -75,9 +76,10 @@ Public Class ctrlLineups
             game.Game_ID = iGameID
             dtbl = game.GetPositionsForGameAndBreak(iBreakNum)
             For iRow = 0 To dtbl.Rows.Count - 1
-                sPlayerNames(util.DsIntField(dtbl, iRow, "Block_Num")) = util.DsStrField(dtbl, iRow, "Player_Name")
-                iPlayerIDs(util.DsIntField(dtbl, iRow, "Block_Num")) = util.DsIntField(dtbl, iRow, "Player_ID")
-                ShowBlock(util.DsIntField(dtbl, iRow, "Block_Num"))
+                iBlock = util.DsIntField(dtbl, iRow, "Block_Num")
+                sPlayerNames(iBlock) = util.DsStrField(dtbl, iRow, "Player_Name")
+                iPlayerIDs(iBlock) = util.DsIntField(dtbl, iRow, "Player_ID")
+                ShowBlock(iBlock)
             Next
         Catch ex As Exception
             Dim errHandler As New clsErrorHandler
