@@ -232,7 +232,7 @@ Public Class clsFieldResults ' used the get and save results from the picklist d
     ''' filters.
     ''' </summary>
     Public Function GetResultsForSeasonAndFieldID(ByVal bOurTeam As Boolean) As DataTable
-        Const sPROC_NAME As String = sCLASS_NAME & "GetResultCountForSeasonAndFieldID"
+        Const sPROC_NAME As String = sCLASS_NAME & "GetResultsForSeasonAndFieldID"
         Dim dsData As DataSet
         Dim sSQL As String
         Dim iRet As Integer

@@ -27,7 +27,7 @@ Public Class clsGames
 
         Catch ex As Exception
             ' oh crap
-            Throw New Exception("clsPlayers.New->" & ex.Message, ex)
+            Throw New Exception("clsGames.New->" & ex.Message, ex)
         End Try
     End Sub
 
@@ -305,7 +305,7 @@ Public Class clsGames
         Catch ex As Exception
 
             ' oh crap
-            Throw New Exception("GetPositionsForGameAndBreak->" & ex.Message, ex)
+            Throw New Exception("clsGames.GetPositionsForGameAndBreak->" & ex.Message, ex)
 
         End Try
 

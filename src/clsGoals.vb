@@ -193,7 +193,7 @@ Public Class clsGoals
             db.ExecScalarSQL(sSQL, sGoals)
             Return CInt(IIf(sGoals <> "", sGoals, 0))
         Catch ex As Exception
-            Throw New Exception("clsGoals.GetGoalCountForGameIDAndPlayerID->" & ex.Message, ex)
+            Throw New Exception("clsGoals.GetGoalCountForSeasonIDAndPlayerID->" & ex.Message, ex)
         End Try
     End Function
 

@@ -49,7 +49,7 @@ Public Class clsGroups
                     "' WHERE Group_ID = " & iGroupID
             db.ExecSQL(sSQL)
         Catch ex As Exception
-            Throw New Exception("clsGroups.UpdateGroup0>" & ex.Message, ex)
+            Throw New Exception("clsGroups.UpdateGroup->" & ex.Message, ex)
         End Try
     End Sub
 

@@ -174,7 +174,7 @@ Public Class clsLineupUtilLib
             cbNumBreaks.DataSource = dTbl
 
         Catch ex As Exception
-            Throw New Exception("clsLinupUtilLib.FillNumBreaksComboBox->" & ex.Message, ex)
+            Throw New Exception("clsLineupUtilLib.FillNumBreaksComboBox->" & ex.Message, ex)
         End Try
 
     End Sub
@@ -271,7 +271,7 @@ Public Class clsLineupUtilLib
             Return dtblTemp
 
         Catch ex As Exception
-            Throw New Exception("BuildPlayerGroupDataTable->" & ex.Message, ex)
+            Throw New Exception("clsLineupUtilLib.BuildPlayerGroupDataTable->" & ex.Message, ex)
         End Try
     End Function
 

@@ -31,7 +31,7 @@ Public Class clsPlayerPositions
             iGameID = -1
 
         Catch ex As Exception
-            Throw New Exception("clsPlayers.New->" & ex.Message, ex)
+            Throw New Exception("clsPlayerPositions.New->" & ex.Message, ex)
         End Try
     End Sub
 
@@ -234,7 +234,7 @@ Public Class clsPlayerPositions
             'execute the sql
             db.ExecSQL(sSQL, iRowsAffected)
         Catch ex As Exception
-            Throw New Exception("clsPlayerPositions.DeletePlayerPositionsForGame->" & ex.Message, ex)
+            Throw New Exception("clsPlayerPositions.DeletePlayerPositionsForGameAndBreak->" & ex.Message, ex)
         End Try
 
     End Sub

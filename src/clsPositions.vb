@@ -280,7 +280,7 @@ Public Class clsPositions
             db.ExecSQL(sSQL, iRecsAff, Nothing)
 
         Catch excep As Exception
-            Throw New Exception("DeletePositionsForScheme->" & excep.Message, excep)
+            Throw New Exception("clsPositions.DeletePositionsForScheme->" & excep.Message, excep)
         End Try
 
     End Sub

@@ -141,7 +141,7 @@ Public Class clsPracticePlan
             End If
 
         Catch ex As Exception
-            Throw New Exception("clsPracticePlan.GetPlan->" & ex.Message, ex)
+            Throw New Exception("clsPracticePlan.GetPlanForID->" & ex.Message, ex)
         End Try
 
     End Sub
@@ -173,7 +173,7 @@ Public Class clsPracticePlan
             Return ds.Tables(0)
 
         Catch ex As Exception
-            Throw New Exception("clsPracticePlan.GetPlans->" & ex.Message, ex)
+            Throw New Exception("clsPracticePlan.GetPlansForSeasonID->" & ex.Message, ex)
         End Try
 
     End Function

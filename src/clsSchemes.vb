@@ -89,7 +89,7 @@ Public Class clsSchemes
             Return CInt(IIf(sHold = "", 0, sHold))
 
         Catch ex As Exception
-            Throw New Exception("clsSchemes.GetSchemesForTeamAndSeason->" & ex.Message, ex)
+            Throw New Exception("clsSchemes.GetSchemeCountForSeason->" & ex.Message, ex)
         End Try
 
     End Function

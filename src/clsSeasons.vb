@@ -109,7 +109,7 @@ Public Class clsSeasons
             db.ExecSQL(strSQL, rows, ds)
             Return ds.Tables(0)
         Catch ex As Exception
-            Throw New Exception("clsSeasons.GetSeasonsForPlayerAndTeamID->" & ex.Message, ex)
+            Throw New Exception("clsSeasons.GetSeasonsForTeamAndPlayerID->" & ex.Message, ex)
         End Try
     End Function
 
@@ -143,7 +143,7 @@ Public Class clsSeasons
             End If
 
         Catch ex As Exception
-            Throw New Exception("GetSeasonForSeasonID->" & ex.Message, ex)
+            Throw New Exception("clsSeasons.GetSeasonForSeasonID->" & ex.Message, ex)
         End Try
     End Sub
 

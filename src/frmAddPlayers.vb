@@ -196,7 +196,7 @@ Public Class frmAddPlayers
             End With
 
         Catch ex As Exception
-            Throw New Exception("SetupPlayersDataGrid->" & ex.Message, ex)
+            Throw New Exception("frmAddPlayers.SetupPlayersDataGrid->" & ex.Message, ex)
         End Try
     End Sub
 
@@ -228,7 +228,7 @@ Public Class frmAddPlayers
 
 
         Catch ex As Exception
-            Throw New Exception("FillPlayerDataGrid->" & ex.Message, ex)
+            Throw New Exception("frmAddPlayers.FillPlayerDataGrid->" & ex.Message, ex)
         End Try
     End Sub
 
@@ -272,7 +272,7 @@ Public Class frmAddPlayers
             txtPlayerParents.Text = player.Parents
 
         Catch ex As Exception
-            Throw New Exception("GetPlayerInfo->" & ex.Message, ex)
+            Throw New Exception("frmAddPlayers.GetPlayerInfo->" & ex.Message, ex)
         End Try
     End Sub
 
@@ -290,7 +290,7 @@ Public Class frmAddPlayers
             txtPlayerParents.Text = ""
 
         Catch ex As Exception
-            Throw New Exception("ClearPlayerInfo->" & ex.Message, ex)
+            Throw New Exception("frmAddPlayers.ClearPlayerInfo->" & ex.Message, ex)
         End Try
     End Sub
 
@@ -636,7 +636,7 @@ Public Class frmAddPlayers
             pnlPlayers.Height = Me.Height - pnlPlayers.Top - 50
 
         Catch ex As Exception
-            Throw New Exception("frmAddPlayers.ResizeChart->" & ex.Message, ex)
+            Throw New Exception("frmAddPlayers.ResizeDataGrid->" & ex.Message, ex)
         End Try
     End Sub
 

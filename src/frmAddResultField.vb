@@ -205,7 +205,7 @@ Public Class frmAddResultField
 				[field].UpdateResultField()
 			Next
 		Catch ex As Exception
-			Throw New Exception("frmAddresultField.UpdateFields->" & ex.Message, ex)
+			Throw New Exception("frmAddResultField.UpdateFields->" & ex.Message, ex)
 		End Try
 	End Sub
 	

@@ -130,7 +130,7 @@ Public Class frmGroupResults
             dgvGroupTotals.Width = Me.Width - 30
             dgvGroupTotals.Height = Me.Height - dgvGroupTotals.Top - 50
         Catch ex As Exception
-            Throw New Exception("frmEditAllPlayers.ResizeGrid->" & ex.Message, ex)
+            Throw New Exception("frmGroupResults.ResizeGrid->" & ex.Message, ex)
         End Try
     End Sub
 

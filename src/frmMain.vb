@@ -223,7 +223,7 @@ Public Class frmMain
             UserFieldsToolStripMenuItem.Enabled = bEnable
             DefineGroupsToolStripMenuItem.Enabled = bEnable
         Catch ex As Exception
-            Throw New Exception("frmMain.EnableForm->" & ex.Message, ex)
+            Throw New Exception("frmMain.EnableOrDisableForm->" & ex.Message, ex)
         End Try
     End Sub
     Private Sub cmdTeams_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTeams.Click

@@ -164,7 +164,7 @@ Public Class frmMultiSeasonGamesRpt
             txtTotalGames.Text = iTotalGames
 
         Catch ex As Exception
-            Throw New Exception("FillGamesDataGrid->" & ex.Message, ex)
+            Throw New Exception("frmMultiSeasonGamesRpt.FillGamesDataGrid->" & ex.Message, ex)
         End Try
 
     End Sub
@@ -324,7 +324,7 @@ Public Class frmMultiSeasonGamesRpt
             txtGameResults.Width = Me.Width - txtGameResults.Left - 30
 
         Catch ex As Exception
-            Throw New Exception("frmMultiSeasonGamesRpt.ResizeChart->" & ex.Message, ex)
+            Throw New Exception("frmMultiSeasonGamesRpt.ResizeDataGrid->" & ex.Message, ex)
         End Try
 
     End Sub

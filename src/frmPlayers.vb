@@ -567,7 +567,7 @@ Public Class frmPlayers
             Me.pnlPlayers.Width = Me.Width - 30
             Me.pnlPlayers.Height = Me.Height - pnlPlayers.Top - 50
         Catch ex As Exception
-            Throw New Exception("frmEditAllPlayers.ResizeGrid->" & ex.Message, ex)
+            Throw New Exception("frmPlayers.ResizeGrid->" & ex.Message, ex)
         End Try
     End Sub
 

@@ -430,7 +430,7 @@ Public Class frmResults
             lblOpponentResults.Top = dgvTheirResults.Top - 20
 
         Catch ex As Exception
-            Throw New Exception("frmEditAllPlayers.ResizeGrid->" & ex.Message, ex)
+            Throw New Exception("frmResults.ResizeGrid->" & ex.Message, ex)
         End Try
     End Sub
 End Class

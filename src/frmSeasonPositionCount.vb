@@ -371,7 +371,7 @@ Public Class frmSeasonPositionCount
             dgvPositions.Width = Me.Width - 30
             dgvPositions.Height = Me.Height - dgvPositions.Top - 50
         Catch ex As Exception
-            Throw New Exception("frmEditAllPlayers.ResizeGrid->" & ex.Message, ex)
+            Throw New Exception("frmSeasonPositionCount.ResizeGrid->" & ex.Message, ex)
         End Try
     End Sub
 
