@@ -121,12 +121,12 @@ Public Class frmAddGroup
         End Try
     End Sub
 
-    Private Sub pageUpdateGroup_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabctrlGroups.SelectedIndexChanged
+    Private Sub tabctrlGroups_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabctrlGroups.SelectedIndexChanged
         Try
             FillDataGridView()
         Catch ex As Exception
             Dim errorhandler As New clsErrorHandler
-            notify.ErrorNotification("Could not load form.", errorhandler.InsertError(("frmAddGroup.pageUpdateGroup_Enter->" & ex.Message)), "Program Error")
+            notify.ErrorNotification("Could not load form.", errorhandler.InsertError(("frmAddGroup.tabctrlGroups_SelectedIndexChanged->" & ex.Message)), "Program Error")
         End Try
     End Sub
 
@@ -146,7 +146,7 @@ Public Class frmAddGroup
             Me.dgvGroups.RefreshEdit()
         Catch ex As Exception
             ' Each level adds its own name, so the logged message reads like
-            ' "frmAddGroup.pageUpdateGroup_Enter->frmAddGroup.FillDataGridView->" followed by the
+            ' "frmAddGroup.tabctrlGroups_SelectedIndexChanged->frmAddGroup.FillDataGridView->" followed by the
             ' original text.
             Throw New Exception(("frmAddGroup.FillDataGridView->" & ex.Message), ex)
         End Try

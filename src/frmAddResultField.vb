@@ -106,7 +106,7 @@ Public Class frmAddResultField
 	''' This runs each time the user changes tabs. Both grids are reloaded from the stored
 	''' fields, so any unsaved renames, toggles or moves are lost.
 	''' </summary>
-	Private Sub pageUpdateFields_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabctrlAddOrUpdate.SelectedIndexChanged
+	Private Sub tabctrlAddOrUpdate_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabctrlAddOrUpdate.SelectedIndexChanged
 		Try
 			'Get fields we track for
 			Dim tblOurResultFields As DataTable = [field].GetResultFields(True, False)
@@ -118,7 +118,7 @@ Public Class frmAddResultField
 			
 		Catch ex As Exception
 			Dim Errs As New clsErrorHandler()
-			notify.ErrorNotification("Could not load page.", Errs.InsertError("frmAddResultField.PageUpdateFields_Enter->" & ex.Message),"Program Error")
+			notify.ErrorNotification("Could not load page.", Errs.InsertError("frmAddResultField.tabctrlAddOrUpdate_SelectedIndexChanged->" & ex.Message),"Program Error")
 		End Try
 	End Sub
 	

@@ -606,7 +606,7 @@ Public Class frmMain
             notify.ErrorNotification("Could not open form.", errHandler.InsertError("frmMain.dgvGames_CellContentClick->" & ex.Message), "Program Error")
         End Try
     End Sub
-    Private Sub dgvGames_RowHeaderMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvGames.CellMouseDoubleClick
+    Private Sub dgvGames_CellMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvGames.CellMouseDoubleClick
         Try
             ' A double-click on a column header (row -1) names no game.
             If e.RowIndex < 0 Then Exit Sub
@@ -622,7 +622,7 @@ Public Class frmMain
             End If
         Catch ex As Exception
             Dim errHandler As New clsErrorHandler
-            notify.ErrorNotification("Could not open form.", errHandler.InsertError("frmMain.dgvGames_RowHeaderMouseDoubleClick->" & ex.Message), "Program Error")
+            notify.ErrorNotification("Could not open form.", errHandler.InsertError("frmMain.dgvGames_CellMouseDoubleClick->" & ex.Message), "Program Error")
         End Try
     End Sub
     Private Sub FillPracticesDataGrid()
