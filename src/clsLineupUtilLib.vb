@@ -289,31 +289,31 @@ Public Class clsLineupUtilLib
     ''' Created: 10/18/09
     ''' </summary>
     Public Sub GetPlayerPositionCount(ByRef dtblPositionCounts As DataTable, ByVal iGameOrSeasonID As Integer, ByVal bForGame As Boolean, ByVal iBreakCnt As Integer)
-        Dim dtblPlayerPostitions As DataTable
+        Dim dtblPlayerPositions As DataTable
         Dim iCnt As Integer
         Dim playerPosTemp As clsPlayerPositions
 
         Try
             'Get player positions for game 
-            dtblPlayerPostitions = New DataTable
+            dtblPlayerPositions = New DataTable
             playerPosTemp = New clsPlayerPositions
             If bForGame Then
                 playerPosTemp.Game_ID = iGameOrSeasonID
                 ' The game query reads Game_ID from the property, while the season query takes the
                 ' ID as an argument.
-                dtblPlayerPostitions = playerPosTemp.GetPlayerPositionsForGame
+                dtblPlayerPositions = playerPosTemp.GetPlayerPositionsForGame
             Else
                 'get positions for season
-                dtblPlayerPostitions = playerPosTemp.GetPlayerPositionsForSeasonID(iGameOrSeasonID)
+                dtblPlayerPositions = playerPosTemp.GetPlayerPositionsForSeasonID(iGameOrSeasonID)
             End If
 
             'Go through results, for each player postion, go through pos table and add
-            For iCnt = 0 To dtblPlayerPostitions.Rows.Count - 1
+            For iCnt = 0 To dtblPlayerPositions.Rows.Count - 1
                 ' Each result row is one break played at one position, so group counts are the
                 ' number of breaks a player spent in any position of that group.
                 ' dtblPositionCounts should come from BuildPlayerGroupDataTable with the same
                 ' iBreakCnt.
-                Call AddPlayerToGroup(dtblPositionCounts, util.DsStrField(dtblPlayerPostitions, iCnt, "Player_Name", False, Nothing), util.DsStrField(dtblPlayerPostitions, iCnt, "Group_Name", False, Nothing), iBreakCnt)
+                Call AddPlayerToGroup(dtblPositionCounts, util.DsStrField(dtblPlayerPositions, iCnt, "Player_Name", False, Nothing), util.DsStrField(dtblPlayerPositions, iCnt, "Group_Name", False, Nothing), iBreakCnt)
             Next iCnt
 
         Catch ex As Exception
@@ -329,7 +329,7 @@ Public Class clsLineupUtilLib
     ''' </summary>
     Private Sub AddPlayerToGroup(ByRef dtblPlayerGroups As DataTable, ByVal sPlayerName As String, ByVal sGroupName As String, ByVal iBreakCnt As Integer)
         Dim iCnt As Integer
-        Dim iCnt2 As Integer
+        Dim iOutCnt As Integer
         Dim iCurrentCnt As Integer
         Try
             iCurrentCnt = 0
@@ -345,13 +345,13 @@ Public Class clsLineupUtilLib
                     ' catch below wraps that error.
                     dtblPlayerGroups.Rows(iCnt)(sGroupName) = iCurrentCnt
                     'update the out coutn also
-                    iCnt2 = util.DsIntField(dtblPlayerGroups, iCnt, sOutText, iBreakCnt)
+                    iOutCnt = util.DsIntField(dtblPlayerGroups, iCnt, sOutText, iBreakCnt)
                     ' Out never goes below 0. If a player has more position rows than iBreakCnt,
                     ' the group counts keep rising while Out stays at 0.
-                    If iCnt2 > 0 Then
-                        iCnt2 -= 1
+                    If iOutCnt > 0 Then
+                        iOutCnt -= 1
                     End If
-                    dtblPlayerGroups.Rows(iCnt)(sOutText) = iCnt2
+                    dtblPlayerGroups.Rows(iCnt)(sOutText) = iOutCnt
                 End If
             Next iCnt
 
@@ -370,11 +370,11 @@ Public Class clsLineupUtilLib
         ' Same counting as AddPlayerToGroup, but the table needs one column per position name plus
         ' the Out column.
         Dim iCnt As Integer
-        Dim iCnt2 As Integer
+        Dim iOutCnt As Integer
         Dim iCurrentCnt As Integer
         Try
             iCurrentCnt = 0
-            iCnt2 = 0
+            iOutCnt = 0
             'Go through the table and look at each player, if it is the player in this function, add to count
             For iCnt = 0 To dtblPlayerPos.Rows.Count - 1
                 If util.DsStrField(dtblPlayerPos, iCnt, "Player_Name", False, Nothing) = sPlayerName Then
@@ -383,11 +383,11 @@ Public Class clsLineupUtilLib
                     iCurrentCnt += 1
                     dtblPlayerPos.Rows(iCnt)(sPositionName) = iCurrentCnt
                     'update the out count also
-                    iCnt2 = util.DsIntField(dtblPlayerPos, iCnt, sOutText, iBreakCnt)
-                    If iCnt2 > 0 Then
-                        iCnt2 -= 1
+                    iOutCnt = util.DsIntField(dtblPlayerPos, iCnt, sOutText, iBreakCnt)
+                    If iOutCnt > 0 Then
+                        iOutCnt -= 1
                     End If
-                    dtblPlayerPos.Rows(iCnt)(sOutText) = iCnt2
+                    dtblPlayerPos.Rows(iCnt)(sOutText) = iOutCnt
                 End If
             Next iCnt
 

@@ -160,8 +160,8 @@ Public Class clsSchemes
         'RETURNS: The number of schemes copied.
 
         Try
-            Dim tblSeason As DataTable              'Retrieves Season values
-            Dim tblScheme As DataTable              'Retrieves Scheme values for each Season
+            Dim tblSchemes As DataTable             'Retrieves the old season's schemes
+            Dim tblPositions As DataTable           'Retrieves the positions of each scheme
             Dim iSchemes As Integer                 'Loop counter
             Dim iPositions As Integer               'Loop counter
             Dim oPositions As clsPositions          'Object local variable
@@ -169,20 +169,20 @@ Public Class clsSchemes
             oPositions = New clsPositions
             Me.iSeasonID = iOldSeasonID             'Set the season to the old one
 
-            tblSeason = Me.GetSchemesForTeamAndSeason     'Get all of the schemes for the season
+            tblSchemes = Me.GetSchemesForTeamAndSeason     'Get all of the schemes for the season
             Me.iSeasonID = iNewSeasonID
 
-            For iSchemes = 0 To tblSeason.Rows.Count - 1
-                Me.sSchemeName = util.DsStrField(tblSeason, iSchemes, "Scheme_Name") 'Pull all schemes and add to new season
+            For iSchemes = 0 To tblSchemes.Rows.Count - 1
+                Me.sSchemeName = util.DsStrField(tblSchemes, iSchemes, "Scheme_Name") 'Pull all schemes and add to new season
                 Call Me.AddScheme()
-                oPositions.Scheme_ID = util.DsIntField(tblSeason, iSchemes, "Scheme_ID") 'Pull the positions as the old scheme
+                oPositions.Scheme_ID = util.DsIntField(tblSchemes, iSchemes, "Scheme_ID") 'Pull the positions as the old scheme
 
-                tblScheme = oPositions.GetPositionsForScheme()
-                For iPositions = 0 To tblScheme.Rows.Count - 1
+                tblPositions = oPositions.GetPositionsForScheme()
+                For iPositions = 0 To tblPositions.Rows.Count - 1
                     oPositions.Scheme_ID = iSchemeID        'Add block positions to new scheme 
-                    oPositions.Block_Num = util.DsIntField(tblScheme, iPositions, "Block_Num")
-                    oPositions.Group_ID = util.DsIntField(tblScheme, iPositions, "Group_ID")
-                    oPositions.Position_Name = util.DsStrField(tblScheme, iPositions, "Position_Name")
+                    oPositions.Block_Num = util.DsIntField(tblPositions, iPositions, "Block_Num")
+                    oPositions.Group_ID = util.DsIntField(tblPositions, iPositions, "Group_ID")
+                    oPositions.Position_Name = util.DsStrField(tblPositions, iPositions, "Position_Name")
                     oPositions.AddPosition()
                 Next
             Next

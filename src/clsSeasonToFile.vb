@@ -284,11 +284,11 @@ Public Class clsSeasonToFile
     ''' </summary>
     Private Function OutputTeamGoalsByBreak() As System.Text.StringBuilder
         Try
-            Dim j, iPlayerGoals, iTeamGoals As Integer
+            Dim j, iBreakGoals, iTotalGoals As Integer
             Dim sBreak As String = "Half "
             Dim sb As New System.Text.StringBuilder
-            iPlayerGoals = 0
-            iTeamGoals = 0
+            iBreakGoals = 0
+            iTotalGoals = 0
 
             sBreak = IIf(season.Number_Of_Breaks = 2, "Half ", "Quarter ")
 
@@ -303,21 +303,21 @@ Public Class clsSeasonToFile
             'Put in the Team's scores
             sb.AppendLine("<tr><th>" & team.Team_Name & "</th>")
             For j = 1 To season.Number_Of_Breaks
-                iPlayerGoals = goal.GetGoalCountForSeasonAndBreak(j, True)
-                sb.AppendLine("<td>" & iPlayerGoals & "</td>")
-                iTeamGoals = iTeamGoals + iPlayerGoals
+                iBreakGoals = goal.GetGoalCountForSeasonAndBreak(j, True)
+                sb.AppendLine("<td>" & iBreakGoals & "</td>")
+                iTotalGoals = iTotalGoals + iBreakGoals
             Next j
-            sb.AppendLine("<td><strong>" & iTeamGoals & "</strong></td></tr>")
+            sb.AppendLine("<td><strong>" & iTotalGoals & "</strong></td></tr>")
 
             'Put in the opponents scores
-            iTeamGoals = 0
+            iTotalGoals = 0
             sb.AppendLine("<tr><th>Opponent</th>")
             For j = 1 To season.Number_Of_Breaks
-                iPlayerGoals = goal.GetGoalCountForSeasonAndBreak(j, False)
-                sb.AppendLine("<td>" & iPlayerGoals & "</td>")
-                iTeamGoals = iTeamGoals + iPlayerGoals
+                iBreakGoals = goal.GetGoalCountForSeasonAndBreak(j, False)
+                sb.AppendLine("<td>" & iBreakGoals & "</td>")
+                iTotalGoals = iTotalGoals + iBreakGoals
             Next j
-            sb.AppendLine("<td><strong>" & iTeamGoals & "</strong></td></tr>")
+            sb.AppendLine("<td><strong>" & iTotalGoals & "</strong></td></tr>")
             sb.AppendLine("</table>") 'sbTeamsGoals
 
             Return sb
@@ -360,8 +360,8 @@ Public Class clsSeasonToFile
     Public Sub OutputIndexFile(ByVal saIndexOutput As System.Collections.ArrayList)
         Try
             Dim io As New clsIndexOutput
-            Dim th, wh, lh As Integer
-            th = 0 : wh = 0 : lh = 0
+            Dim iTotalTied, iTotalWon, iTotalLost As Integer
+            iTotalTied = 0 : iTotalWon = 0 : iTotalLost = 0
             Dim tw As New System.IO.StreamWriter(sOutDir & "\index.html")
 
             tw.WriteLine("<html>")
@@ -381,15 +381,15 @@ Public Class clsSeasonToFile
                 tw.WriteLine("<td align='center'><strong>" & io.Tied & "</strong></td>")
                 tw.WriteLine("</tr>")
                 ' These are totals over all seasons, and an empty list gives zeros.
-                wh = wh + io.Won
-                lh = lh + io.Lost
-                th = th + io.Tied
+                iTotalWon = iTotalWon + io.Won
+                iTotalLost = iTotalLost + io.Lost
+                iTotalTied = iTotalTied + io.Tied
             Next
             tw.WriteLine("<tr>")
             tw.WriteLine("<th>Totals</th>")
-            tw.WriteLine("<th align='center'>" & CStr(wh) & "</th>")
-            tw.WriteLine("<th align='center'>" & CStr(lh) & "</th>")
-            tw.WriteLine("<th align='center'>" & CStr(th) & "</th>")
+            tw.WriteLine("<th align='center'>" & CStr(iTotalWon) & "</th>")
+            tw.WriteLine("<th align='center'>" & CStr(iTotalLost) & "</th>")
+            tw.WriteLine("<th align='center'>" & CStr(iTotalTied) & "</th>")
             tw.WriteLine("</tr>")
 
             tw.WriteLine("</center>")

@@ -212,10 +212,10 @@ Public Class clsSeasons
             Dim rows As Integer
             Dim ds As DataSet
             Dim strSQL As String
-            Dim strScalar As String
+            Dim strNewSeasonID As String
 
             ds = New DataSet
-            strScalar = "-1"
+            strNewSeasonID = "-1"
 
             ' Team ID and name come from the properties, so a copy can go to another team under a
             ' new name.
@@ -242,10 +242,10 @@ Public Class clsSeasons
                 ")"
 
             ' The new season's ID is the key the insert gave it.
-            db.ExecInsertSQL(strSQL, rows, strScalar)
+            db.ExecInsertSQL(strSQL, rows, strNewSeasonID)
 
-            ' Stays -1 when the insert reports no rows, since strScalar starts as "-1".
-            CopySeason = CInt(strScalar)
+            ' Stays -1 when the insert reports no rows, since strNewSeasonID starts as "-1".
+            CopySeason = CInt(strNewSeasonID)
 
         Catch ex As Exception
             Throw New Exception("clsSeasons.CopySeason->" & ex.Message, ex)

@@ -123,12 +123,12 @@ Public Class frmAddPlayers
                 .AllowUserToAddRows = False
 
                 'header
-                Dim iplayer_idColumn As DataGridViewTextBoxColumn
-                iplayer_idColumn = New DataGridViewTextBoxColumn
-                iplayer_idColumn.HeaderText = "Player_ID"
-                iplayer_idColumn.Name = "Player_ID"
-                iplayer_idColumn.Visible = False
-                dgvPlayers.Columns.Add(iplayer_idColumn)
+                Dim player_idColumn As DataGridViewTextBoxColumn
+                player_idColumn = New DataGridViewTextBoxColumn
+                player_idColumn.HeaderText = "Player_ID"
+                player_idColumn.Name = "Player_ID"
+                player_idColumn.Visible = False
+                dgvPlayers.Columns.Add(player_idColumn)
 
                 ' PrintPage reads these cells by index, not name: 2 first name, 3 last name, 4
                 ' parents, 5 address, 6 phone, 7 email. Adding or reordering columns changes what
@@ -488,12 +488,10 @@ Public Class frmAddPlayers
         Try
 
             Dim i As Int32
-            ' The headers and row cells use these positions as follows: x_last for Parents and
-            ' x_parents for Phone.
             Dim y_track As Int32 = 25
             Dim x_first As Int32 = 25
-            Dim x_last As Int32 = 225
-            Dim x_parents As Int32 = 375
+            Dim x_parents As Int32 = 225
+            Dim x_phone As Int32 = 375
             Dim x_email As Int32 = 475
             Dim x_address As Int32 = 700
             Dim font_row As Font = New Font("Arial", 8, FontStyle.Regular)
@@ -513,8 +511,8 @@ Public Class frmAddPlayers
             'print column headers for the player information (2 lines)
             y_track = y_track + (line_space * 1)
             e.Graphics.DrawString("Name", font_heading, Brushes.Black, x_first, y_track)
-            e.Graphics.DrawString("Parents", font_heading, Brushes.Black, x_last, y_track)
-            e.Graphics.DrawString("Phone", font_heading, Brushes.Black, x_parents, y_track)
+            e.Graphics.DrawString("Parents", font_heading, Brushes.Black, x_parents, y_track)
+            e.Graphics.DrawString("Phone", font_heading, Brushes.Black, x_phone, y_track)
             e.Graphics.DrawString("EMail", font_heading, Brushes.Black, x_email, y_track)
             e.Graphics.DrawString("Address", font_heading, Brushes.Black, x_address, y_track)
 
@@ -525,8 +523,8 @@ Public Class frmAddPlayers
             y_track = y_track + (line_space * 1)
             For i = iPrintRow To dgvPlayers.Rows.Count - 1
                 e.Graphics.DrawString(dgvPlayers.Rows(i).Cells(2).FormattedValue & " " & dgvPlayers.Rows(i).Cells(3).FormattedValue, font_row, Brushes.Black, x_first, y_track)
-                e.Graphics.DrawString(dgvPlayers.Rows(i).Cells(4).FormattedValue, font_row, Brushes.Black, x_last, y_track)
-                e.Graphics.DrawString(dgvPlayers.Rows(i).Cells(6).FormattedValue, font_row, Brushes.Black, x_parents, y_track)
+                e.Graphics.DrawString(dgvPlayers.Rows(i).Cells(4).FormattedValue, font_row, Brushes.Black, x_parents, y_track)
+                e.Graphics.DrawString(dgvPlayers.Rows(i).Cells(6).FormattedValue, font_row, Brushes.Black, x_phone, y_track)
                 e.Graphics.DrawString(dgvPlayers.Rows(i).Cells(7).FormattedValue, font_row, Brushes.Black, x_email, y_track)
                 ' The address starts 12 units above the row's other cells. With a line_space of
                 ' 13, that is just under the previous divider, which leaves about three address

@@ -161,7 +161,7 @@ Public Class frmAddScheme
     ''' <param name="e">The mouse pointer button that was clicked.</param>
     Private Sub Panel_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
         Try
-            Dim lblbPosition As New Label
+            Dim lblPosition As New Label
             Dim ctrlTemp As New Control
             Dim iIndex As Integer
             Dim iTempIndex As Integer = 0
@@ -173,7 +173,7 @@ Public Class frmAddScheme
             ' "Panel17" (length 7) gives Right(…, 2) = "17", which becomes 17.
             iTempIndex = pnlTemp.Name.IndexOf("l") + 1
             iIndex = Strings.Right(pnlTemp.Name, pnlTemp.Name.Length - iTempIndex)
-            lblbPosition = pnlTemp.Controls.Item("Label" & iIndex)
+            lblPosition = pnlTemp.Controls.Item("Label" & iIndex)
 
             If e.Button = Windows.Forms.MouseButtons.Left Then ' activates the position on the grid
                 ' Once the count reaches the season maximum, every left-click is refused, including
@@ -183,15 +183,15 @@ Public Class frmAddScheme
                     ' InputBox returns "" on Cancel or empty input, and then the block is left as
                     ' it was.
                     If sPositionName <> "" Then
-                        lblbPosition.Visible = True
-                        lblbPosition.Text = sPositionName
+                        lblPosition.Visible = True
+                        lblPosition.Text = sPositionName
                         pnlTemp.BackColor = Color.LightBlue
 
                         'add to hash table
                         If hashPositions.Contains(iIndex) = False Then
-                            hashPositions.Add(iIndex, lblbPosition.Text)
+                            hashPositions.Add(iIndex, lblPosition.Text)
                         Else
-                            hashPositions.Item(iIndex) = lblbPosition.Text
+                            hashPositions.Item(iIndex) = lblPosition.Text
                         End If
                     End If
                 Else
@@ -199,7 +199,7 @@ Public Class frmAddScheme
                 End If
 
             ElseIf e.Button = Windows.Forms.MouseButtons.Right Then 'deactivates the position on the grid
-                lblbPosition.Visible = False
+                lblPosition.Visible = False
                 pnlTemp.BackColor = Color.Transparent
 
                 'remove from hash table

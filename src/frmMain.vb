@@ -406,8 +406,8 @@ Public Class frmMain
     End Sub
     Private Sub DefineGroupsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefineGroupsToolStripMenuItem.Click
         Try
-            Dim AddPosition As New frmAddGroup
-            AddPosition.ShowDialog()
+            Dim AddGroup As New frmAddGroup
+            AddGroup.ShowDialog()
         Catch ex As Exception
             Dim errHandler As New clsErrorHandler
             notify.ErrorNotification("Could not open form.", errHandler.InsertError("frmMain.DefineGroupsToolStripMenuItem_Click->" & ex.Message), "Program Error")
@@ -415,10 +415,10 @@ Public Class frmMain
     End Sub
     Private Sub SeasonPositionCountsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeasonPositionCountsToolStripMenuItem.Click
         Try
-            Dim AddPosition As New frmSeasonPositionCount
-            AddPosition.Team_ID = cbTeams.SelectedValue
-            AddPosition.Season_ID = cbSeasons.SelectedValue
-            AddPosition.ShowDialog()
+            Dim SeasonPositionCount As New frmSeasonPositionCount
+            SeasonPositionCount.Team_ID = cbTeams.SelectedValue
+            SeasonPositionCount.Season_ID = cbSeasons.SelectedValue
+            SeasonPositionCount.ShowDialog()
         Catch ex As Exception
             Dim errHandler As New clsErrorHandler
             notify.ErrorNotification("Could not open form.", errHandler.InsertError("frmMain.SeasonPositionCountsToolStripMenuItem_Click->" & ex.Message), "Program Error")
@@ -784,7 +784,7 @@ Public Class frmMain
     Private Sub SetupDataGridView(ByRef dgv As DataGridView, ByVal sFieldName As String, ByVal bIsOurTeam As Boolean)
         Try
             Dim dgvPlayerID As DataGridViewTextBoxColumn
-            Dim dgvPlayerNme As DataGridViewTextBoxColumn
+            Dim dgvPlayerName As DataGridViewTextBoxColumn
             Dim dgvHalf As DataGridViewTextBoxColumn
             Dim dgvTotal As DataGridViewTextBoxColumn
             Dim i As Integer
@@ -826,10 +826,10 @@ Public Class frmMain
                     dgvPlayerID.Visible = False
                     dgv.Columns.Add(dgvPlayerID)
 
-                    dgvPlayerNme = New DataGridViewTextBoxColumn
-                    dgvPlayerNme.HeaderText = "Player"
-                    dgvPlayerNme.Name = "Player_Name"
-                    dgv.Columns.Add(dgvPlayerNme)
+                    dgvPlayerName = New DataGridViewTextBoxColumn
+                    dgvPlayerName.HeaderText = "Player"
+                    dgvPlayerName.Name = "Player_Name"
+                    dgv.Columns.Add(dgvPlayerName)
 
                 End If
                 If season.Number_Of_Breaks = 2 Then

@@ -83,7 +83,7 @@ Public Class frmPlayerResults
             Dim dtblHeader As New DataTable
             Dim cCol As DataColumn
             Dim row As DataRow
-            Dim dtblReturn As DataTable
+            Dim dtblSeasonPlayers As DataTable
             Dim sBreakName As String = "Quarter "
 
             ' Player ID Column
@@ -106,11 +106,11 @@ Public Class frmPlayerResults
                 dtblHeader.Columns.Add(cCol)
             Next
 
-            dtblReturn = player.GetPlayersForSeasonID(False)
-            For intX = 0 To dtblReturn.Rows.Count - 1 Step 1
+            dtblSeasonPlayers = player.GetPlayersForSeasonID(False)
+            For intX = 0 To dtblSeasonPlayers.Rows.Count - 1 Step 1
                 row = dtblHeader.NewRow()
-                row("Player_ID") = util.DsIntField(dtblReturn, intX, "Player_ID", 0)
-                row("Player_Name") = util.DsStrField(dtblReturn, intX, "Player_Name", False, Nothing)
+                row("Player_ID") = util.DsIntField(dtblSeasonPlayers, intX, "Player_ID", 0)
+                row("Player_Name") = util.DsStrField(dtblSeasonPlayers, intX, "Player_Name", False, Nothing)
                 dtblHeader.Rows.Add(row)
             Next intX
 
@@ -233,17 +233,14 @@ Public Class frmPlayerResults
     Private Sub PopulatePlayerDataGrid(ByRef dgv As DataGridView, ByVal iFieldID As Integer)
         Dim dtbl As DataTable
         Dim brk As Integer
-        Dim row As Integer = 0
-        Dim iCurr As Integer
         Dim iNew As Integer
         Dim player_ID As Integer
         Dim sRowData() As String
         Dim iValue As Integer
         Dim playerrow As Integer
-        Dim sNewValue As String
+        Dim sExistingValue As String
 
         Try
-            row = 0
             ' Sized for N+3 values, one per grid column in order: ID, name, N breaks and Total;
             ' with 4 quarters that is 7.
             ReDim sRowData(2 + season.Number_Of_Breaks)
@@ -290,13 +287,12 @@ Public Class frmPlayerResults
                             ' used.
                             If dgv.Rows(playerrow).Cells(0).FormattedValue = player_ID Then
                                 'OK, we found the row and column, get the existing value
-                                sNewValue = dgv.Rows(playerrow).Cells(1 + brk).FormattedValue
+                                sExistingValue = dgv.Rows(playerrow).Cells(1 + brk).FormattedValue
                                 ' A blank cell fails the parse, so the first value is stored as is
                                 ' and later ones add to it; results of 1 and 2 for the same break
                                 ' give 3.
-                                If Int32.TryParse(sNewValue, iValue) Then
-                                    iCurr = iValue
-                                    dgv.Rows(playerrow).Cells(1 + brk).Value = iCurr + iNew
+                                If Int32.TryParse(sExistingValue, iValue) Then
+                                    dgv.Rows(playerrow).Cells(1 + brk).Value = iValue + iNew
                                 Else
                                     dgv.Rows(playerrow).Cells(1 + brk).Value = iNew
                                 End If
@@ -344,13 +340,11 @@ Public Class frmPlayerResults
     Private Sub PopulateOpponentDataGrid(ByRef dgv As DataGridView, ByVal iFieldID As Integer)
         Dim dtbl As DataTable
         Dim brk As Integer
-        Dim row As Integer = 0
-        Dim iCurr As Integer
+        Dim iNew As Integer
         Dim iValue As Integer
-        Dim sNewValue As String
+        Dim sExistingValue As String
 
         Try
-            row = 0
 
             If iFieldID <> -1 Then
                 fieldresult.Season_ID = season.Season_ID
@@ -366,16 +360,16 @@ Public Class frmPlayerResults
                 ' Populate the row.  There is no need to search for the right row. Only one row
                 For x = 0 To dtbl.Rows.Count - 1
                     ' Loop through the result table and add each value to its break column
-                    iCurr = util.DsIntField(dtbl, x, "Field_Value", 0)
+                    iNew = util.DsIntField(dtbl, x, "Field_Value", 0)
                     brk = util.DsIntField(dtbl, x, "Break_Number", 1)
                     ' The opponent grid has no ID or name columns, so break N sits at column N-1
                     ' and Break_Number 1 lands in column 0. Every value goes into the first grid
                     ' row, which must exist or the error goes up to the Load handler.
-                    sNewValue = dgv.Rows(0).Cells(brk - 1).FormattedValue
-                    If Int32.TryParse(sNewValue, iValue) Then
-                        dgv.Rows(0).Cells(brk - 1).Value = iCurr + iValue
+                    sExistingValue = dgv.Rows(0).Cells(brk - 1).FormattedValue
+                    If Int32.TryParse(sExistingValue, iValue) Then
+                        dgv.Rows(0).Cells(brk - 1).Value = iNew + iValue
                     Else
-                        dgv.Rows(0).Cells(brk - 1).Value = iCurr
+                        dgv.Rows(0).Cells(brk - 1).Value = iNew
                     End If
                 Next
 

@@ -212,7 +212,7 @@ Public Class frmPlayers
     End Sub
 
     Private Sub cmdAddPlayers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddPlayers.Click
-        Dim iRow As DataGridViewRow
+        Dim row As DataGridViewRow
         Dim iNumRowsAdded As Integer
         Dim iNumRowsUpdated As Integer
 
@@ -220,28 +220,28 @@ Public Class frmPlayers
             iNumRowsAdded = 0
             iNumRowsUpdated = 0
 
-            For Each iRow In dgvPlayers.Rows
+            For Each row In dgvPlayers.Rows
                 ' Rows with a blank Display Name are skipped even if other cells hold data. The
                 ' blank new-entry row is skipped too.
-                If iRow.IsNewRow = False AndAlso iRow.Cells("Player_Name").FormattedValue.ToString <> "" Then
+                If row.IsNewRow = False AndAlso row.Cells("Player_Name").FormattedValue.ToString <> "" Then
                     ' A fresh object per row stops values from the previous row carrying over.
                     player = New clsPlayers
 
                     player.Season_ID = cbSeasons.SelectedValue
-                    player.Player_Name = iRow.Cells("Player_Name").FormattedValue.ToString
-                    player.Player_First_Name = iRow.Cells("Player_First_Name").FormattedValue.ToString
-                    player.Player_Last_Name = iRow.Cells("Player_Last_Name").FormattedValue.ToString
-                    player.Parents = iRow.Cells("Parents").FormattedValue.ToString
-                    player.Address = iRow.Cells("Address").FormattedValue.ToString
-                    player.Phone = iRow.Cells("Phone").FormattedValue.ToString
-                    player.Email = iRow.Cells("Email").FormattedValue.ToString
-                    player.Player_Comments = iRow.Cells("Player_Comments").FormattedValue.ToString
+                    player.Player_Name = row.Cells("Player_Name").FormattedValue.ToString
+                    player.Player_First_Name = row.Cells("Player_First_Name").FormattedValue.ToString
+                    player.Player_Last_Name = row.Cells("Player_Last_Name").FormattedValue.ToString
+                    player.Parents = row.Cells("Parents").FormattedValue.ToString
+                    player.Address = row.Cells("Address").FormattedValue.ToString
+                    player.Phone = row.Cells("Phone").FormattedValue.ToString
+                    player.Email = row.Cells("Email").FormattedValue.ToString
+                    player.Player_Comments = row.Cells("Player_Comments").FormattedValue.ToString
                     player.Is_Active = True
 
                     ' A Player_ID above zero means an existing player. For example "12" updates
                     ' player 12, while "" or "0" creates a new player.
-                    If iRow.Cells("Player_ID").FormattedValue.ToString <> "" AndAlso CDbl(iRow.Cells("Player_ID").FormattedValue.ToString) > 0 Then
-                        player.Player_ID = CInt(iRow.Cells("Player_ID").FormattedValue.ToString)
+                    If row.Cells("Player_ID").FormattedValue.ToString <> "" AndAlso CDbl(row.Cells("Player_ID").FormattedValue.ToString) > 0 Then
+                        player.Player_ID = CInt(row.Cells("Player_ID").FormattedValue.ToString)
                         player.UpdatePlayer()
                         ' An existing player not yet on this season is counted as both added and
                         ' updated. One such row reports 1 added and 1 updated.

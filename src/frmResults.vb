@@ -67,7 +67,7 @@ Public Class frmResults
     Private Sub GetWonLostResults()
         Try
             Dim dtbl As New DataTable
-            Dim intRow, iOurGoals, iThreirGoals As Integer
+            Dim intRow, iOurGoals, iTheirGoals As Integer
             Dim intWon As Integer = 0
             Dim intLost As Integer = 0
             Dim intTied As Integer = 0
@@ -87,11 +87,11 @@ Public Class frmResults
             ' mode dtbl stays an empty table and all three counts are 0.
             For intRow = 0 To dtbl.Rows.Count - 1
                 iOurGoals = util.DsIntField(dtbl, intRow, "our_goals", 0)
-                iThreirGoals = util.DsIntField(dtbl, intRow, "their_goals", 0)
+                iTheirGoals = util.DsIntField(dtbl, intRow, "their_goals", 0)
 
-                If iOurGoals > iThreirGoals Then
+                If iOurGoals > iTheirGoals Then
                     intWon += 1
-                ElseIf iOurGoals < iThreirGoals Then
+                ElseIf iOurGoals < iTheirGoals Then
                     intLost += 1
                 Else
                     intTied += 1
