@@ -216,13 +216,11 @@ Public Class clsPlayerPositions
     ''' Required Properties: Game_ID, Break_Number
     ''' </summary>
     Public Sub DeletePlayerPositionsForGameAndBreak()
-        Dim dsResults As DataSet
         Dim iRowsAffected As Integer
         Dim sSQL As String
 
 
         Try
-            dsResults = New DataSet
 
             'check for required parameeters
             If iGameID = -1 Or iBreakNum = -1 Then

@@ -172,7 +172,6 @@ Public Class clsSeasonToFile
                     ' down.
                     dtGoals = goal.GetGoalsForGameAndBreak(True, j)
                     If dtGoals.Rows.Count > 0 Then
-                        sGoals = ""
                         For k = 0 To dtGoals.Rows.Count - 1
                             ' A separator is added only between entries, never before the first
                             ' one.

@@ -14,7 +14,7 @@ Public Class frmAddGroup
             SetupDataGridView()
         Catch ex As Exception
             Dim errorhandler As New clsErrorHandler
-            notify.ErrorNotification("Could not load form.", errorhandler.InsertError(("frmAddGroup.frmAddGroup_Load->" & ex.Message)), "Program Error")
+            notify.ErrorNotification("Could not load form.", errorhandler.InsertError("frmAddGroup.frmAddGroup_Load->" & ex.Message), "Program Error")
         End Try
     End Sub
 #End Region
@@ -59,7 +59,7 @@ Public Class frmAddGroup
                 .Dock = DockStyle.Fill
             End With
         Catch ex As Exception
-            Throw New Exception(("frmAddGroup.SetupDataGridView->" & ex.Message), ex)
+            Throw New Exception("frmAddGroup.SetupDataGridView->" & ex.Message, ex)
         End Try
     End Sub
 
@@ -86,7 +86,7 @@ Public Class frmAddGroup
             End If
         Catch ex As Exception
             Dim errorhandler As New clsErrorHandler
-            notify.ErrorNotification("Could not add group.", errorhandler.InsertError(("frmAddGroup.cmdAddGroup_Click->" & ex.Message)), "Program Error")
+            notify.ErrorNotification("Could not add group.", errorhandler.InsertError("frmAddGroup.cmdAddGroup_Click->" & ex.Message), "Program Error")
         End Try
     End Sub
 #End Region
@@ -117,7 +117,7 @@ Public Class frmAddGroup
             notify.SuccessNotification("Groups successfully updated!", "Success")
         Catch ex As Exception
             Dim errorhandler As New clsErrorHandler
-            notify.ErrorNotification("Could not update group.", errorhandler.InsertError(("frmAddGroup.cmdUpdateGroups_Click->" & ex.Message)), "Program Error")
+            notify.ErrorNotification("Could not update group.", errorhandler.InsertError("frmAddGroup.cmdUpdateGroups_Click->" & ex.Message), "Program Error")
         End Try
     End Sub
 
@@ -126,7 +126,7 @@ Public Class frmAddGroup
             FillDataGridView()
         Catch ex As Exception
             Dim errorhandler As New clsErrorHandler
-            notify.ErrorNotification("Could not load form.", errorhandler.InsertError(("frmAddGroup.tabctrlGroups_SelectedIndexChanged->" & ex.Message)), "Program Error")
+            notify.ErrorNotification("Could not load form.", errorhandler.InsertError("frmAddGroup.tabctrlGroups_SelectedIndexChanged->" & ex.Message), "Program Error")
         End Try
     End Sub
 
@@ -148,7 +148,7 @@ Public Class frmAddGroup
             ' Each level adds its own name, so the logged message reads like
             ' "frmAddGroup.tabctrlGroups_SelectedIndexChanged->frmAddGroup.FillDataGridView->" followed by the
             ' original text.
-            Throw New Exception(("frmAddGroup.FillDataGridView->" & ex.Message), ex)
+            Throw New Exception("frmAddGroup.FillDataGridView->" & ex.Message, ex)
         End Try
     End Sub
 

@@ -1,7 +1,7 @@
 Public Class frmAddResultField
 
 	Private util As clsUtilityLib
-	Private [field] As clsResultFields
+	Private field As clsResultFields
 	Private notify As clsNotify
 	
 	Private bFieldsUpdated As Boolean = False
@@ -78,17 +78,17 @@ Public Class frmAddResultField
 				'Create new instance of stat field
 				'Used to prevent potential ghost values
 				'May or may not be necessary
-				[field] = New clsResultFields()
-				[field].Field_Name = txtFieldName.Text.Trim
-				[field].Is_Active = True ' Confirms it is always active by default; this value is just added in this class to prevent issues with clsResultFields class
-				[field].Track_For_Us = rdoTrackForUs.Checked
+				field = New clsResultFields()
+				field.Field_Name = txtFieldName.Text.Trim
+				field.Is_Active = True ' Confirms it is always active by default; this value is just added in this class to prevent issues with clsResultFields class
+				field.Track_For_Us = rdoTrackForUs.Checked
 				' Exactly one of the two tracking flags is set for each field.
-				[field].Track_For_Them = Not [field].Track_For_Us
+				field.Track_For_Them = Not field.Track_For_Us
 				' The sort number is taken for the chosen side only, so each side keeps its own
 				' order.
-				[field].Sort_Order = [field].GetNextSortNumber([field].Track_For_Us)
+				field.Sort_Order = field.GetNextSortNumber(field.Track_For_Us)
 					
-				[field].AddResultField()
+				field.AddResultField()
 				
 			Else
 				notify.WarningNotification("Please enter a field name.", "Missing Data Values")
@@ -109,11 +109,11 @@ Public Class frmAddResultField
 	Private Sub tabctrlAddOrUpdate_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabctrlAddOrUpdate.SelectedIndexChanged
 		Try
 			'Get fields we track for
-			Dim tblOurResultFields As DataTable = [field].GetResultFields(True, False)
+			Dim tblOurResultFields As DataTable = field.GetResultFields(True, False)
 			FillResultFieldDataGrid(dgvOurResultFields, tblOurResultFields)
 			
 			'Get fields are opponent tracked for us
-			Dim tblTheirResultFields As DataTable = [field].GetResultFields(False, False)
+			Dim tblTheirResultFields As DataTable = field.GetResultFields(False, False)
 			FillResultFieldDataGrid(dgvTheirResultFields, tblTheirResultFields)
 			
 		Catch ex As Exception
@@ -191,18 +191,18 @@ Public Class frmAddResultField
 			Dim i As Integer
 			For i = 0 to dgv.Rows.Count - 1
 				' A fresh instance per row keeps values from the previous row from carrying over.
-				[field] = New clsResultFields()
-				[field].Field_ID = CInt(dgv.Rows(i).Cells("Field_ID").FormattedValue)
-				[field].Field_Name = CStr(dgv.Rows(i).Cells("Field_Name").FormattedValue)
+				field = New clsResultFields()
+				field.Field_ID = CInt(dgv.Rows(i).Cells("Field_ID").FormattedValue)
+				field.Field_Name = CStr(dgv.Rows(i).Cells("Field_Name").FormattedValue)
 				' Saved sort order is the row's current position, counted from 1. If a field is
 				' moved to the third row, its Sort_Order becomes 3. This is how Up and Down
 				' reordering is persisted.
-				[field].Sort_Order = i + 1
-				[field].Is_Active = CBool(dgv.Rows(i).Cells("Is_Active").FormattedValue)
-				[field].Track_For_Us = bTrackForUs
-				[field].Track_For_Them = Not bTrackForUs
+				field.Sort_Order = i + 1
+				field.Is_Active = CBool(dgv.Rows(i).Cells("Is_Active").FormattedValue)
+				field.Track_For_Us = bTrackForUs
+				field.Track_For_Them = Not bTrackForUs
 
-				[field].UpdateResultField()
+				field.UpdateResultField()
 			Next
 		Catch ex As Exception
 			Throw New Exception("frmAddResultField.UpdateFields->" & ex.Message, ex)

@@ -162,7 +162,6 @@ Public Class frmAddScheme
     Private Sub Panel_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
         Try
             Dim lblPosition As New Label
-            Dim ctrlTemp As New Control
             Dim iIndex As Integer
             Dim iTempIndex As Integer = 0
             Dim pnlTemp As New Panel
@@ -396,7 +395,6 @@ Public Class frmAddScheme
             Dim pnlFieldPos As New Panel
             Dim textenum As IDictionaryEnumerator
             Dim iIndex As Integer
-            Dim iTempIndex As Integer = 0
             Dim position As New clsPositions
 
             position.Scheme_ID = cbSchemes.SelectedValue
@@ -450,7 +448,7 @@ Public Class frmAddScheme
                 If ctrlTableLayout.GetType.Equals(pnlGrid.GetType) Then
                     ctrlTableLayout.BackColor = Color.Transparent
                     For Each ctrlLabel In ctrlTableLayout.Controls
-                        If ctrlLabel.GetType.Equals(ctrlLabel.GetType) Then
+                        If ctrlLabel.GetType.Equals(lblPosition.GetType) Then
                             ' Labels go back to their own name as placeholder text while hidden.
                             ctrlLabel.Text = ctrlLabel.Name
                             ctrlLabel.Visible = False

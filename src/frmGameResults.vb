@@ -276,7 +276,6 @@ Public Class frmGameResults
         Try
             Dim iFieldValue As Integer
             Dim iBreakNumber As Integer
-            Dim iRowNum As Integer = 0
             dgv.Rows.Add()
             If Not dtblFieldTotals Is Nothing Then
                 For i As Integer = 0 To dtblFieldTotals.Rows.Count - 1

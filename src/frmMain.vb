@@ -508,8 +508,6 @@ Public Class frmMain
             Dim myGoaltotal As New clsGoals
             Dim iteamGoalsFor As Integer = 0
             Dim iteamGoalsAgainst As Integer = 0
-            Dim iOppGoalsFor As Integer = 0
-            Dim iOppGoalsAgainst As Integer = 0
             Dim iMyGoals As Integer
             Dim iTheirGoals As Integer
             Dim iWin As Integer = 0
@@ -740,7 +738,6 @@ Public Class frmMain
     End Function
     Private Sub SetupPlayerTotals()
         Try
-            Dim mydt As New DataTable
             Dim dgv As DataGridView
             'Get list of resultFields
             ClearUserTabs(tabctrlPlayerTotals)
@@ -788,7 +785,7 @@ Public Class frmMain
             Dim dgvHalf As DataGridViewTextBoxColumn
             Dim dgvTotal As DataGridViewTextBoxColumn
             Dim i As Integer
-            Dim sHeadingCode = "Quarter "
+            Dim sHeadingCode As String = "Quarter "
 
             'Reset and define results gridview
             With dgv
@@ -949,7 +946,6 @@ Public Class frmMain
     End Sub
     Private Sub SetupOpponentTotals()
         Try
-            Dim mydt As New DataTable
             Dim dgv As DataGridView
             'Get list of resultFields
             ClearUserTabs(tabctrlOpponentTotals)

@@ -52,7 +52,7 @@ Public Class frmMultiSeasonGamesRpt
 
         Catch ex As Exception
             Dim myError As clsErrorHandler = New clsErrorHandler()
-            notify.ErrorNotification("Could not load form.", CStr(myError.InsertError("frmMultiSeasonGamesRpt.frmMultiSeasonGamesRpt_Load->" & ex.Message)), "Program Error")
+            notify.ErrorNotification("Could not load form.", myError.InsertError("frmMultiSeasonGamesRpt.frmMultiSeasonGamesRpt_Load->" & ex.Message), "Program Error")
         End Try
 
     End Sub
@@ -97,7 +97,7 @@ Public Class frmMultiSeasonGamesRpt
 
         Catch ex As Exception
             Dim myError As clsErrorHandler = New clsErrorHandler()
-            notify.ErrorNotification("Problem with selection.", CStr(myError.InsertError("frmMultiSeasonGamesRpt.cbTeams_SelectedIndexChanged->" & ex.Message)), "Program Error")
+            notify.ErrorNotification("Problem with selection.", myError.InsertError("frmMultiSeasonGamesRpt.cbTeams_SelectedIndexChanged->" & ex.Message), "Program Error")
         End Try
 
     End Sub
@@ -182,7 +182,7 @@ Public Class frmMultiSeasonGamesRpt
 
         Catch ex As Exception
             Dim myError As clsErrorHandler = New clsErrorHandler()
-            notify.ErrorNotification("Could not load comments.", CStr(myError.InsertError("frmMultiSeasonGamesRpt.dgvGames_RowEnter->" & ex.Message)), "Program Error")
+            notify.ErrorNotification("Could not load comments.", myError.InsertError("frmMultiSeasonGamesRpt.dgvGames_RowEnter->" & ex.Message), "Program Error")
         End Try
 
     End Sub
@@ -285,7 +285,7 @@ Public Class frmMultiSeasonGamesRpt
 
         Catch ex As Exception
             Dim myError As clsErrorHandler = New clsErrorHandler()
-            notify.ErrorNotification("Could not create report.", CStr(myError.InsertError("frmMultiSeasonGamesRpt.cmdCreateRpt_Click->" & ex.Message)), "Program Error")
+            notify.ErrorNotification("Could not create report.", myError.InsertError("frmMultiSeasonGamesRpt.cmdCreateRpt_Click->" & ex.Message), "Program Error")
         End Try
 
     End Sub

@@ -555,7 +555,6 @@ Public Class frmPrintLineups
         Dim goals As clsGoals
         Dim iGoalCount As Integer
         Dim iColCtr As Integer
-        Dim iColWidth As Integer = 30
         Dim sBreakCaption As String = "Quarter "
         Dim rectGoals As Rectangle
 

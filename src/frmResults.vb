@@ -411,8 +411,7 @@ Public Class frmResults
             ' Errors during resize are discarded, so resizing never shows an error dialog.
             ResizeGrid()
         Catch ex As Exception
-            Dim myex As Exception = ex
-            myex = Nothing
+            ex = Nothing
         End Try
     End Sub
 
@@ -425,7 +424,7 @@ Public Class frmResults
             ' Height 600 and Top 169, (600 - 169 - 80) / 2 = 175.5, which CInt rounds to 176. The
             ' lower grid then starts at 169 + 176 + 30 = 375, with its label 20 above at 355.
             dgvOurResults.Height = CInt((Me.Height - dgvOurResults.Top - 80) / 2)
-            dgvTheirResults.Top = CInt(dgvOurResults.Top + dgvOurResults.Height + 30)
+            dgvTheirResults.Top = dgvOurResults.Top + dgvOurResults.Height + 30
             dgvTheirResults.Height = CInt((Me.Height - dgvOurResults.Top - 80) / 2)
             lblOpponentResults.Top = dgvTheirResults.Top - 20
 
