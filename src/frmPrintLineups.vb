@@ -8,7 +8,7 @@ Public Class frmPrintLineups
 
     Private util As clsUtilityLib
     ''' <summary>
-    ''' Stays -1 unless Game_ID is set before Load, which then uses game 5.
+    ''' Stays -1 unless Game_ID is set before Load; when it is still -1, Load uses game 5.
     ''' </summary>
     Private iGameID As Integer
     Private game As clsGames
