@@ -137,9 +137,10 @@ Public Class ctrlLineups
         Try
             Dim iBlock As Integer = Array.IndexOf(lblBlocks, sender)
             Dim sPlayerName As String = e.Data.GetData(GetType(String))
+            Dim iOldBlock As Integer = Array.IndexOf(sPlayerNames, sPlayerName)
             Dim player As New clsPlayers
 
-            If Array.IndexOf(sPlayerNames, sPlayerName) > 0 Then TakePlayerOff(Array.IndexOf(sPlayerNames, sPlayerName))
+            If iOldBlock > 0 Then TakePlayerOff(iOldBlock)
             If sPlayerNames(iBlock) <> "" Then TakePlayerOff(iBlock)
             sPlayerNames(iBlock) = sPlayerName
             player.Season_ID = iSeasonID
